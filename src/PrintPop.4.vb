@@ -13,10 +13,6 @@ Partial Public Class PrintPop
 
     ' 共通変数
 
-    Public Property RetCd() As Integer
-
-    Public Property Copy() As Integer
-
 #End Region
 
 #Region " コントロール操作処理 及び 画面入力情報取得処理 "

@@ -1,0 +1,83 @@
+Imports System.Threading
+
+''' <summary>
+''' Starts the program as it starts itself (its exe's Main, so that GetBasePath finds the exe's
+''' folder), runs a test's steps once the main window is up, then closes it. Every dialog that opens
+''' on the way is answered by the next answer queued with Answer; its text is kept in Shown.
+''' </summary>
+Friend Module Program
+    Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
+    Public ReadOnly Shown As New List(Of String)
+    Private ReadOnly Answers As New Queue(Of Action(Of Form))
+    Private ReadOnly Handled As New HashSet(Of Form)
+
+    ''' <summary>Removes what earlier starts left beside the exe, so the next start is a first start.</summary>
+    Public Sub Reset()
+        For Each name As String In {"AtenaStyle.xml", "FormStyle.xml", "AtenaRecent.csv", "Customer.xml"}
+            IO.File.Delete(IO.Path.Combine(Folder, name))
+        Next
+    End Sub
+
+    Public Sub Answer(ParamArray answers() As Action(Of Form))
+        For Each a As Action(Of Form) In answers
+            Program.Answers.Enqueue(a)
+        Next
+    End Sub
+
+    ''' <summary>An answer that closes a message box with the given button.</summary>
+    Public Function Press(ByVal result As DialogResult) As Action(Of Form)
+        Return Sub(f) f.DialogResult = result
+    End Function
+
+    Public Sub Run(ByVal steps As Action(Of MainForm))
+        Dim failure As Exception = Nothing
+        Shown.Clear() : Answers.Clear() : Handled.Clear()
+        Dim ui As New Thread(
+            Sub()
+                Dim dialogs As New System.Windows.Forms.Timer With {.Interval = 50}
+                Dim start As New System.Windows.Forms.Timer With {.Interval = 50}
+                AddHandler dialogs.Tick, Sub() AnswerDialogs()
+                AddHandler start.Tick,
+                    Sub()
+                        Dim main As MainForm = Application.OpenForms.OfType(Of MainForm)().FirstOrDefault()
+                        If main Is Nothing OrElse Not main.Visible Then Return
+                        start.Stop()
+                        Try
+                            steps(main)
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                        If Not main.IsDisposed Then main.Close()
+                    End Sub
+                dialogs.Start() : start.Start()
+                Try
+                    AppDomain.CurrentDomain.ExecuteAssembly(IO.Path.Combine(Folder, "ATENAKUN.exe"))
+                Catch ex As Exception
+                    failure = ex
+                End Try
+                dialogs.Stop() : start.Stop()
+            End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.Start()
+        If Not ui.Join(120000) Then
+            ui.Abort()
+            Throw New TimeoutException("The program did not close. Dialogs: " & String.Join(" / ", Shown))
+        End If
+        If failure IsNot Nothing Then Throw New Exception(failure.Message & " Dialogs: " & String.Join(" / ", Shown), failure)
+    End Sub
+
+    Private Sub AnswerDialogs()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If TypeOf f Is MainForm OrElse Not f.Visible OrElse Not f.Modal OrElse Handled.Contains(f) Then Continue For
+            Handled.Add(f)
+            Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Shown.Add(f.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(f))))
+            If Answers.Count = 0 Then
+                Shown.Add("(not answered)")
+                f.DialogResult = DialogResult.Cancel
+            Else
+                Answers.Dequeue()(f)
+            End If
+        Next
+    End Sub
+End Module
