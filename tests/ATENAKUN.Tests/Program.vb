@@ -31,7 +31,7 @@ Friend Module Program
 
     Public Sub Run(ByVal steps As Action(Of MainForm))
         Dim failure As Exception = Nothing
-        Shown.Clear() : Answers.Clear() : Handled.Clear()
+        Shown.Clear() : Handled.Clear()
         Dim ui As New Thread(
             Sub()
                 Dim dialogs As New System.Windows.Forms.Timer With {.Interval = 50}
@@ -59,7 +59,9 @@ Friend Module Program
             End Sub)
         ui.SetApartmentState(ApartmentState.STA)
         ui.Start()
-        If Not ui.Join(120000) Then
+        Dim closed As Boolean = ui.Join(30000)
+        Answers.Clear()
+        If Not closed Then
             ui.Abort()
             Throw New TimeoutException("The program did not close. Dialogs: " & String.Join(" / ", Shown))
         End If
