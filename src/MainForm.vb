@@ -1949,7 +1949,7 @@ NextRow1:
                         Finally
                             'ワークシートの後処理
                             If Not excelSheet Is Nothing Then
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(excelSheet)
+                                If System.Runtime.InteropServices.Marshal.IsComObject(excelSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelSheet)
                                 excelSheet = Nothing
                             End If
                         End Try
@@ -1961,7 +1961,7 @@ NextRow1:
                                 '   Bookが開かれていた場合クローズ
                                 excelBook.Close()
                             Finally
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(excelBook)
+                                If System.Runtime.InteropServices.Marshal.IsComObject(excelBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelBook)
                                 excelBook = Nothing
                             End Try
                         End If
@@ -1969,7 +1969,7 @@ NextRow1:
                 Finally
                     'ワークブック群の後処理
                     If Not excelBooks Is Nothing Then
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(excelBooks)
+                        If System.Runtime.InteropServices.Marshal.IsComObject(excelBooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelBooks)
                         excelBooks = Nothing
                     End If
                 End Try
@@ -1982,7 +1982,7 @@ NextRow1:
                         excelApp.DisplayAlerts = False
                         excelApp.Quit()
                     Finally
-                        System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+                        If System.Runtime.InteropServices.Marshal.IsComObject(excelApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
                         excelApp = Nothing
                     End Try
                 End If
@@ -2304,7 +2304,7 @@ NextRow1:
                             flg = True
                         Finally
                             If Not sheetAddress Is Nothing Then
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(sheetAddress)
+                                If System.Runtime.InteropServices.Marshal.IsComObject(sheetAddress) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(sheetAddress)
                                 sheetAddress = Nothing
                             End If
                         End Try
@@ -2316,7 +2316,7 @@ NextRow1:
                                 Try
                                     excelBook.Close()
                                 Finally
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(excelBook)
+                                    If System.Runtime.InteropServices.Marshal.IsComObject(excelBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelBook)
                                     excelBook = Nothing
                                 End Try
                             End If
@@ -2325,7 +2325,7 @@ NextRow1:
                 Finally
                     If Not flg Then
                         If Not excelBooks Is Nothing Then
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(excelBooks)
+                            If System.Runtime.InteropServices.Marshal.IsComObject(excelBooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelBooks)
                             excelBooks = Nothing
                         End If
                     End If
@@ -2336,7 +2336,7 @@ NextRow1:
                         Try
                             excelApp.Quit()
                         Finally
-                            System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+                            If System.Runtime.InteropServices.Marshal.IsComObject(excelApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
                             excelApp = Nothing
                         End Try
                     End If

@@ -10,6 +10,7 @@ Friend Module Program
     Public ReadOnly Shown As New List(Of String)
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private ReadOnly Handled As New HashSet(Of Form)
+    Private ReadOnly Seen As New HashSet(Of Form)
 
     ''' <summary>Removes what earlier starts left beside the exe, so the next start is a first start.</summary>
     Public Sub Reset()
@@ -29,9 +30,29 @@ Friend Module Program
         Return Sub(f) f.DialogResult = result
     End Function
 
+    ''' <summary>An answer that fills in CsvForm with a style (its place in the list), a file and the header flag, then presses OK.</summary>
+    Public Function ChooseFile(ByVal file As String, Optional ByVal header As Boolean = True, Optional ByVal style As Integer = 1) As Action(Of Form)
+        Return Sub(f)
+                   Dim csv As CsvForm = DirectCast(f, CsvForm)
+                   csv.cmbStyleSelect.SelectedIndex = style
+                   csv.txtFileName.Text = file
+                   csv.cbxTitleflg.Checked = header
+                   csv.btnOK.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>The grid's data rows as lines of tab-separated cells, the No column first.</summary>
+    Public Function Rows(ByVal main As MainForm) As String()
+        Return main.DataTable0.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(vbTab, r.ItemArray)).ToArray()
+    End Function
+
+    Public Sub WriteCsv(ByVal file As String, ParamArray lines() As String)
+        IO.File.WriteAllText(file, String.Join(vbCrLf, lines) & vbCrLf, Text.Encoding.GetEncoding(932))
+    End Sub
+
     Public Sub Run(ByVal steps As Action(Of MainForm))
         Dim failure As Exception = Nothing
-        Shown.Clear() : Handled.Clear()
+        Shown.Clear() : Handled.Clear() : Seen.Clear()
         Dim ui As New Thread(
             Sub()
                 Dim dialogs As New System.Windows.Forms.Timer With {.Interval = 50}
@@ -68,9 +89,11 @@ Friend Module Program
         If failure IsNot Nothing Then Throw New Exception(failure.Message & " Dialogs: " & String.Join(" / ", Shown), failure)
     End Sub
 
+    ' The newest dialog is answered first, one tick after it is seen, so that its Shown has run.
     Private Sub AnswerDialogs()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToArray()
             If TypeOf f Is MainForm OrElse Not f.Visible OrElse Not f.Modal OrElse Handled.Contains(f) Then Continue For
+            If Seen.Add(f) Then Return
             Handled.Add(f)
             Dim text As Reflection.FieldInfo = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
             Shown.Add(f.Text & If(text Is Nothing, "", ": " & CStr(text.GetValue(f))))
@@ -80,6 +103,7 @@ Friend Module Program
             Else
                 Answers.Dequeue()(f)
             End If
+            Return
         Next
     End Sub
 End Module
