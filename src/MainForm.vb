@@ -447,6 +447,9 @@ Public Class MainForm
 
             Dim frm As SetupForm = New SetupForm()
             frm.ShowDialog()
+            ' The dialogs end with Hide. Under mono only a closed dialog enables this window
+            ' again, so it is enabled here after each of them.
+            Me.Enabled = True
 
         Catch ex As Exception
             log.Error(ex.Message)
@@ -480,6 +483,7 @@ Public Class MainForm
                 csvPop.InOutKbn = "2"
             End If
             csvPop.ShowDialog()
+            Me.Enabled = True
             '
             '   戻り情報チェック
             '
@@ -750,6 +754,7 @@ Public Class MainForm
             If Pv_CustomerCode = "zzzz-zzzz-zzzzz" Then J3Flg = False
             Dim printDlg As PrintPop = New PrintPop(dgvMeisai, Secect, J3Flg)
             printDlg.ShowDialog()
+            Me.Enabled = True
             '
             '   戻り情報チェック
             '
@@ -789,6 +794,7 @@ Public Class MainForm
             Dim updateForm As VerForm = New VerForm()
             updateForm.ProcKbn = "0"                 ' 参照のみ
             updateForm.ShowDialog()
+            Me.Enabled = True
             ' InitializeForm runs again after the dialog closes, re-reading customer information
             ' and refreshing the title and licence label.
             InitializeForm()

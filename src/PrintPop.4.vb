@@ -99,8 +99,8 @@ Partial Public Class PrintPop
             End If
         Next
         ' If the default printer is not found in the list, the first installed printer stays
-        ' selected.
-        Me.cbxPrinter.SelectedIndex = x
+        ' selected. With no printer installed the list stays empty and nothing is selected.
+        If Me.cbxPrinter.Items.Count > 0 Then Me.cbxPrinter.SelectedIndex = x
 
         Me.cbxKeisyouichi.SelectedIndex = 0
         Me.cbxKeisyoumei.SelectedIndex = 0
@@ -651,6 +651,20 @@ Partial Public Class PrintPop
 
         ' ユーザーの既定のブラウザを起動し、問い合わせページを開きます
         System.Diagnostics.Process.Start("http://www.support.example/toiawase.html")
+
+    End Sub
+
+    '//////////////////////////////////////////////////////////////////////////////
+    '　機能：印刷方向切替イベントを処理する
+    '　引数：sender     in  選択されたボタン
+    '　　　：e          in  詳細情報
+    '　戻値：無し
+    '　備考：選択された方向の画像のみを表示する
+    '//////////////////////////////////////////////////////////////////////////////
+    Private Sub rbnDirection_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles rbnLeftRight.CheckedChanged, rbnUpDown.CheckedChanged
+
+        Me.pbxLeftRight.Visible = Me.rbnLeftRight.Checked
+        Me.pbxUpDown.Visible = Me.rbnUpDown.Checked
 
     End Sub
 

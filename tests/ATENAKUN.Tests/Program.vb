@@ -84,7 +84,7 @@ Friend Module Program
         Answers.Clear()
         If Not closed Then
             ui.Abort()
-            Throw New TimeoutException("The program did not close. Dialogs: " & String.Join(" / ", Shown))
+            Throw New TimeoutException("The program did not close. Dialogs: " & String.Join(" / ", Shown), failure)
         End If
         If failure IsNot Nothing Then Throw New Exception(failure.Message & " Dialogs: " & String.Join(" / ", Shown), failure)
     End Sub
@@ -101,7 +101,10 @@ Friend Module Program
                 Shown.Add("(not answered)")
                 f.DialogResult = DialogResult.Cancel
             Else
-                Answers.Dequeue()(f)
+                ' Run from the message loop, not inside this tick, so that a dialog that the answer
+                ' opens is answered too.
+                Dim reply As Action(Of Form) = Answers.Dequeue()
+                f.BeginInvoke(New Action(Sub() reply(f)))
             End If
             Return
         Next
