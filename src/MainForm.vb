@@ -922,7 +922,7 @@ Public Class MainForm
                     ' GetClipboardContent offers several formats. Putting back only the plain-text
                     ' form means a later paste, here or in another program, sees tab- and
                     ' line-separated text.
-                    Clipboard.SetDataObject(Clipboard.GetData(DataFormats.Text))
+                    Clipboard.SetDataObject(Clipboard.GetData(DataFormats.UnicodeText))
                     Pv_CopyMode = True
                     e.Handled = True
                 End If
@@ -931,7 +931,7 @@ Public Class MainForm
                 '
                 If e.KeyCode = System.Windows.Forms.Keys.X AndAlso e.Control Then
                     Clipboard.SetDataObject(dgvMeisai.GetClipboardContent())
-                    Clipboard.SetDataObject(Clipboard.GetData(DataFormats.Text))
+                    Clipboard.SetDataObject(Clipboard.GetData(DataFormats.UnicodeText))
                     Pv_CopyMode = False
                     e.Handled = True
                 End If
@@ -1098,7 +1098,7 @@ Public Class MainForm
     Private Sub DataGridViewRow_Copy(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click, ToolStripMenuItem0.Click
         Try
             Clipboard.SetDataObject(dgvMeisai.GetClipboardContent())
-            Clipboard.SetDataObject(Clipboard.GetData(DataFormats.Text))
+            Clipboard.SetDataObject(Clipboard.GetData(DataFormats.UnicodeText))
             ' The menu item name chooses the mode: ToolStripMenuItem0 is cut, and any other caller
             ' is copy.
             If sender.name = "ToolStripMenuItem0" Then
@@ -1263,8 +1263,10 @@ NextRow1:
             If rs = System.Windows.Forms.DialogResult.OK Then
                 For Each dgr In dgvMeisai.SelectedRows
                     ' The new-entry row cannot be removed, so it is skipped even when selected.
+                    ' The row goes from the bound table: mono's grid, removing only its own row,
+                    ' would leave the data behind.
                     If dgr.IsNewRow = False Then
-                        dgvMeisai.Rows.Remove(dgr)
+                        DataTable0.Rows.Remove(CType(dgr.DataBoundItem, DataRowView).Row)
                     End If
                 Next
             End If

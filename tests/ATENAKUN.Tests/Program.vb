@@ -30,7 +30,10 @@ Friend Module Program
         Return Sub(f) f.DialogResult = result
     End Function
 
-    ''' <summary>An answer that fills in CsvForm with a style (its place in the list), a file and the header flag, then presses OK.</summary>
+    ''' <summary>
+    ''' An answer that fills in CsvForm with a style (its place in the list), a file and the header
+    ''' flag, then presses OK; a CsvForm that refused them is then cancelled.
+    ''' </summary>
     Public Function ChooseFile(ByVal file As String, Optional ByVal header As Boolean = True, Optional ByVal style As Integer = 1) As Action(Of Form)
         Return Sub(f)
                    Dim csv As CsvForm = DirectCast(f, CsvForm)
@@ -38,6 +41,7 @@ Friend Module Program
                    csv.txtFileName.Text = file
                    csv.cbxTitleflg.Checked = header
                    csv.btnOK.PerformClick()
+                   If csv.Visible Then csv.btnCansel.PerformClick()
                End Sub
     End Function
 
@@ -45,6 +49,11 @@ Friend Module Program
     Public Function Rows(ByVal main As MainForm) As String()
         Return main.DataTable0.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(vbTab, r.ItemArray)).ToArray()
     End Function
+
+    ''' <summary>Raises KeyDown on a control, as a key press that reaches it does.</summary>
+    Public Sub Key(ByVal target As Control, ByVal keys As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {New KeyEventArgs(keys)})
+    End Sub
 
     Public Sub WriteCsv(ByVal file As String, ParamArray lines() As String)
         IO.File.WriteAllText(file, String.Join(vbCrLf, lines) & vbCrLf, Text.Encoding.GetEncoding(932))
@@ -61,7 +70,8 @@ Friend Module Program
                 AddHandler start.Tick,
                     Sub()
                         Dim main As MainForm = Application.OpenForms.OfType(Of MainForm)().FirstOrDefault()
-                        If main Is Nothing OrElse Not main.Visible Then Return
+                        ' A dialog that Load opens leaves the window disabled until it is answered.
+                        If main Is Nothing OrElse Not main.Visible OrElse Not main.Enabled Then Return
                         start.Stop()
                         Try
                             steps(main)

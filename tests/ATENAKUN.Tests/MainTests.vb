@@ -1,0 +1,82 @@
+Public Class MainTests
+    Private Shared ReadOnly Source As String = IO.Path.Combine(Folder, "main.csv")
+
+    Private Shared Sub Fill(ByVal main As MainForm)
+        WriteCsv(Source, "1,123-4567,東京都,千代田区,,山田,,,", "2,100-0001,大阪府,北区,,佐藤,花子,,備考", "3,600-0001,京都府,,,鈴木,,,")
+        Answer(ChooseFile(Source, header:=False), Press(DialogResult.No))
+        main.btnInput.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub TheGridIsSavedOnCloseAndRestoredOnTheNextStart()
+        Reset()
+        Run(Sub(main) Fill(main))
+        Assert.Equal("""123-4567"",""東京都"",""千代田区"","""",""山田"","""","""",""""" & vbCrLf &
+                     """100-0001"",""大阪府"",""北区"","""",""佐藤"",""花子"","""",""備考""" & vbCrLf &
+                     """600-0001"",""京都府"","""","""",""鈴木"","""","""",""""" & vbCrLf,
+                     IO.File.ReadAllText(IO.Path.Combine(Folder, "AtenaRecent.csv"), Text.Encoding.GetEncoding(932)))
+        Dim rows() As String = Nothing
+        Answer(Press(DialogResult.Yes))
+        Run(Sub(main) rows = Program.Rows(main))
+        Assert.Equal({"1", "2", "3"}, rows.Select(Function(r) r.Split(ControlChars.Tab)(0)))
+        Assert.Equal("2" & vbTab & "100-0001" & vbTab & "大阪府" & vbTab & "北区" & vbTab & vbTab & "佐藤" & vbTab & "花子" & vbTab & vbTab & "備考", rows(1))
+        Assert.StartsWith("『宛名くん』を開始します。。。確認: 前回終了時の内容を表示しますか？", Shown(0))
+    End Sub
+
+    <Fact>
+    Public Sub FunctionKeysReachTheirButtons()
+        Reset()
+        Dim link As Boolean
+        Answer(Press(DialogResult.OK), Press(DialogResult.OK),
+               Sub(f) DirectCast(f, CsvForm).btnCansel.PerformClick(),
+               Sub(f) DirectCast(f, CsvForm).btnCansel.PerformClick(),
+               Sub(f) DirectCast(f, PrintPop).btnCansel.PerformClick(),
+               Press(DialogResult.No), Press(DialogResult.OK))
+        Run(Sub(main)
+                For Each k As Keys In {Keys.F3, Keys.F8, Keys.F5, Keys.F6, Keys.F12, Keys.F11}
+                    Key(main, k)
+                Next
+                link = main.LinkLabel1.Visible
+                Key(main, Keys.F1)
+            End Sub)
+        Assert.True(link)
+        Assert.StartsWith("お願い: 『宛名くん』無料版をご利用いただきありがとうございます。" & vbCrLf & vbCrLf & "申し訳ありませんが、無料版ではこの機能はご利用になれません。", Shown(0).Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
+        Assert.Equal(Shown(0), Shown(1))
+        Assert.Equal({"『宛名くん』データ取込（CSV,Excel）", "『宛名くん』ＣＳＶ保存", "『宛名くん』ラベル印刷指定"}, Shown.Skip(2).Take(3))
+        Assert.StartsWith("確認: 入力された内容をクリアしますがよろしいですか？", Shown(5))
+        Assert.StartsWith("　ご利用の御礼: 簡単ラベル印刷『宛名くん』を終了します。", Shown(6))
+    End Sub
+
+    <Fact>
+    Public Sub ClearEmptiesTheGridAfterAsking()
+        Reset()
+        Dim rows() As String = Nothing
+        Run(Sub(main)
+                Fill(main)
+                Answer(Press(DialogResult.Yes))
+                main.btnClear.PerformClick()
+                rows = Program.Rows(main)
+            End Sub)
+        Assert.DoesNotContain(rows, Function(r) r.Contains("東京都"))
+    End Sub
+
+    ' Run in a domain of its own: the Application.Exit of its Load would end every later start here.
+    <Fact>
+    Public Sub TheStartForACallingProgramClosesAtOnce()
+        Reset()
+        Dim domain As AppDomain = AppDomain.CreateDomain("calling program", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Try
+            domain.DoCallBack(AddressOf StartForACallingProgram)
+        Finally
+            AppDomain.Unload(domain)
+        End Try
+        Assert.False(IO.File.Exists(IO.Path.Combine(Folder, "AtenaStyle.xml")))
+    End Sub
+
+    Private Shared Sub StartForACallingProgram()
+        Dim ui As New Threading.Thread(Sub() Application.Run(New MainForm("param")))
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        If Not ui.Join(10000) Then Throw New TimeoutException("The start for a calling program did not close.")
+    End Sub
+End Class
