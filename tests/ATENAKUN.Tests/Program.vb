@@ -45,6 +45,16 @@ Friend Module Program
                End Sub
     End Function
 
+    ''' <summary>An answer that picks a file in an open or save dialog.</summary>
+    Public Function PickFile(ByVal file As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                   Dim dialog As Object = f.GetType().GetField("owner", flags).GetValue(f)
+                   DirectCast(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog), ComboBox).Text = file
+                   DirectCast(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog), Button).PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>The grid's data rows as lines of tab-separated cells, the No column first.</summary>
     Public Function Rows(ByVal main As MainForm) As String()
         Return main.DataTable0.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(vbTab, r.ItemArray)).ToArray()
