@@ -1,11 +1,4 @@
 Public Class GridTests
-    Private Shared Sub Fill(ByVal main As MainForm)
-        Dim csv As String = IO.Path.Combine(Folder, "grid.csv")
-        WriteCsv(csv, "1,123-4567,東京都,千代田区,,山田,,,", "2,100-0001,大阪府,北区,,佐藤,花子,,備考", "3,600-0001,京都府,,,鈴木,,,")
-        Answer(ChooseFile(csv, header:=False), Press(DialogResult.No))
-        main.btnInput.PerformClick()
-    End Sub
-
     Private Shared Sub SelectCells(ByVal grid As DataGridView, ByVal row As Integer, ParamArray columns() As Integer)
         grid.ClearSelection()
         grid.CurrentCell = grid(columns(0), row)
@@ -29,7 +22,7 @@ Public Class GridTests
     Public Sub CellsAreCopiedPastedAndEmptiedWithTheKeys()
         Reset()
         Run(Sub(main)
-                Fill(main)
+                Fill(main, ThreeAddresses)
                 Dim grid As DataGridView = main.dgvMeisai
                 SelectCells(grid, 0, 1, 2)
                 Key(grid, Keys.Control Or Keys.C)
@@ -59,7 +52,7 @@ Public Class GridTests
         Dim afterDelete() As String = Nothing
         Dim afterInsert() As String = Nothing
         Run(Sub(main)
-                Fill(main)
+                Fill(main, ThreeAddresses)
                 Dim grid As DataGridView = main.dgvMeisai
                 Dim rows As Func(Of String()) = Function() Enumerable.Range(0, grid.Rows.Count - 1).Select(Function(i) Cell(main, 0, i) & ":" & Cell(main, 1, i) & ":" & Cell(main, 5, i)).ToArray()
                 SelectRow(grid, 0)

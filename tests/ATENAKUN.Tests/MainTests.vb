@@ -1,16 +1,8 @@
 Public Class MainTests
-    Private Shared ReadOnly Source As String = IO.Path.Combine(Folder, "main.csv")
-
-    Private Shared Sub Fill(ByVal main As MainForm)
-        WriteCsv(Source, "1,123-4567,東京都,千代田区,,山田,,,", "2,100-0001,大阪府,北区,,佐藤,花子,,備考", "3,600-0001,京都府,,,鈴木,,,")
-        Answer(ChooseFile(Source, header:=False), Press(DialogResult.No))
-        main.btnInput.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub TheGridIsSavedOnCloseAndRestoredOnTheNextStart()
         Reset()
-        Run(Sub(main) Fill(main))
+        Run(Sub(main) Fill(main, ThreeAddresses))
         Assert.Equal("""123-4567"",""東京都"",""千代田区"","""",""山田"","""","""",""""" & vbCrLf &
                      """100-0001"",""大阪府"",""北区"","""",""佐藤"",""花子"","""",""備考""" & vbCrLf &
                      """600-0001"",""京都府"","""","""",""鈴木"","""","""",""""" & vbCrLf,
@@ -52,7 +44,7 @@ Public Class MainTests
         Reset()
         Dim rows() As String = Nothing
         Run(Sub(main)
-                Fill(main)
+                Fill(main, "1,123-4567,東京都,千代田区,,山田,,,")
                 Answer(Press(DialogResult.Yes))
                 main.btnClear.PerformClick()
                 rows = Program.Rows(main)

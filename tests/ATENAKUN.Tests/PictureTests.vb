@@ -1,8 +1,4 @@
 Public Class PictureTests
-    Private Shared Sub DoubleClick(ByVal target As Control)
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub TheFreeEditionRefusesAnotherPicture()
         Reset()

@@ -1,13 +1,6 @@
 Public Class PrintTests
     Private Shared ReadOnly Addresses() As String = {"1,123-4567,東京都,千代田区,,山田,,,", "2,100-0001,大阪府,,,佐藤,,,", "3,２００－０００２,京都府,,,鈴木,,,"}
 
-    Private Shared Sub Fill(ByVal main As MainForm, ParamArray lines() As String)
-        Dim csv As String = IO.Path.Combine(Folder, "print.csv")
-        WriteCsv(csv, lines)
-        Answer(ChooseFile(csv, header:=False), Press(DialogResult.No))
-        main.btnInput.PerformClick()
-    End Sub
-
     ' The rows that the preview window got, each as its 郵便番号 and 宛名１.
     Private Shared Function Report() As String()
         Dim preview As AtenaPreview = Application.OpenForms.OfType(Of AtenaPreview)().Single()

@@ -8,6 +8,7 @@ Imports System.Threading
 Friend Module Program
     Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)
     Public ReadOnly Shown As New List(Of String)
+    Public ReadOnly ThreeAddresses() As String = {"1,123-4567,東京都,千代田区,,山田,,,", "2,100-0001,大阪府,北区,,佐藤,花子,,備考", "3,600-0001,京都府,,,鈴木,,,"}
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private ReadOnly Handled As New HashSet(Of Form)
     Private ReadOnly Seen As New HashSet(Of Form)
@@ -63,6 +64,19 @@ Friend Module Program
     ''' <summary>Raises KeyDown on a control, as a key press that reaches it does.</summary>
     Public Sub Key(ByVal target As Control, ByVal keys As Keys)
         GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {New KeyEventArgs(keys)})
+    End Sub
+
+    ''' <summary>Raises DoubleClick on a control, as a double click on it does.</summary>
+    Public Sub DoubleClick(ByVal target As Control)
+        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Fills the grid as a user does: a CSV of these lines imported with the standard style, replacing what is there.</summary>
+    Public Sub Fill(ByVal main As MainForm, ParamArray lines() As String)
+        Dim csv As String = IO.Path.Combine(Folder, "fill.csv")
+        WriteCsv(csv, lines)
+        Answer(ChooseFile(csv, header:=False), Press(DialogResult.No))
+        main.btnInput.PerformClick()
     End Sub
 
     Public Sub WriteCsv(ByVal file As String, ParamArray lines() As String)

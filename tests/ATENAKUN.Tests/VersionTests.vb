@@ -9,7 +9,7 @@ Public Class VersionTests
                 Answer(Sub(f)
                            dialog = DirectCast(f, VerForm)
                            shown = {dialog.lblLicense.Text, dialog.lblName.Text, dialog.lblCount.Text, dialog.lblLimit.Text, dialog.lblVersion.Text}
-                           GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dialog.lblLicense, {EventArgs.Empty})
+                           DoubleClick(dialog.lblLicense)
                            errors.Add(dialog.txtLicensecd1.Visible.ToString())
                            dialog.txtLicensecd1.Text = "123"
                            dialog.btnOK.PerformClick()
