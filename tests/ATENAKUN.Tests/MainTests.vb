@@ -32,7 +32,7 @@ Public Class MainTests
                 Key(main, Keys.F1)
             End Sub)
         Assert.True(link)
-        Assert.StartsWith("お願い: 『宛名くん』無料版をご利用いただきありがとうございます。" & vbCrLf & vbCrLf & "申し訳ありませんが、無料版ではこの機能はご利用になれません。", Shown(0).Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
+        Assert.StartsWith("お願い: 『宛名くん』無料版をご利用いただきありがとうございます。" & vbCrLf & vbCrLf & "申し訳ありませんが、無料版ではこの機能はご利用になれません。", Shown(0))
         Assert.Equal(Shown(0), Shown(1))
         Assert.Equal({"『宛名くん』データ取込（CSV,Excel）", "『宛名くん』ＣＳＶ保存", "『宛名くん』ラベル印刷指定"}, Shown.Skip(2).Take(3))
         Assert.StartsWith("確認: 入力された内容をクリアしますがよろしいですか？", Shown(5))
