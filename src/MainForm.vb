@@ -1263,10 +1263,8 @@ NextRow1:
             If rs = System.Windows.Forms.DialogResult.OK Then
                 For Each dgr In dgvMeisai.SelectedRows
                     ' The new-entry row cannot be removed, so it is skipped even when selected.
-                    ' The row goes from the bound table: mono's grid, removing only its own row,
-                    ' would leave the data behind.
                     If dgr.IsNewRow = False Then
-                        DataTable0.Rows.Remove(CType(dgr.DataBoundItem, DataRowView).Row)
+                        dgvMeisai.Rows.Remove(dgr)
                     End If
                 Next
             End If

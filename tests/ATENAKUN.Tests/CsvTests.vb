@@ -24,7 +24,7 @@ Public Class CsvTests
         Dim rows() As String = Nothing
         Run(Sub(main)
                 AddStyle()
-                Answer(ChooseFile(first), Press(DialogResult.No))
+                Answer(ChooseFile(first))
                 main.btnInput.PerformClick()
                 Answer(ChooseFile(second, header:=False, style:=2), Press(DialogResult.Yes))
                 main.btnInput.PerformClick()
@@ -44,14 +44,14 @@ Public Class CsvTests
         WriteCsv(csv, "1,100-0001,東京都", "2,100-0002," & New String("あ"c, 31), "3,100-0003,京都府")
         Dim rows() As String = Nothing
         Run(Sub(main)
-                Answer(ChooseFile(csv, header:=False), Press(DialogResult.No), Press(DialogResult.Yes), Press(DialogResult.OK))
+                Answer(ChooseFile(csv, header:=False), Press(DialogResult.Yes), Press(DialogResult.OK))
                 main.btnInput.PerformClick()
                 rows = Program.Rows(main)
             End Sub)
         Assert.Equal(3, rows.Length)
-        Assert.StartsWith("確認: 入力ファイル確認（様式の項目数より、入力ファイルの項目数が少ない）", Shown(2))
-        Assert.Equal("エラー: 取り込んだデータに既定の項目長を超える項目がありました。（2行目）", Shown(3))
-        Assert.Equal(4, Shown.Count)
+        Assert.StartsWith("確認: 入力ファイル確認（様式の項目数より、入力ファイルの項目数が少ない）", Shown(1))
+        Assert.Equal("エラー: 取り込んだデータに既定の項目長を超える項目がありました。（2行目）", Shown(2))
+        Assert.Equal(3, Shown.Count)
     End Sub
 
     <Fact>
@@ -75,13 +75,13 @@ Public Class CsvTests
                            csv.btnCansel.PerformClick()
                        End Sub, Press(DialogResult.OK))
                 main.btnInput.PerformClick()
-                Answer(ChooseFile(missing), Press(DialogResult.Yes), Press(DialogResult.No), Press(DialogResult.OK))
+                Answer(ChooseFile(missing), Press(DialogResult.Yes), Press(DialogResult.OK))
                 main.btnInput.PerformClick()
             End Sub)
         Assert.Equal({"入力様式を選択してください。", "入力ファイルを指定してください。"}, errors)
         Assert.StartsWith("エラー: 指定したファイルは取扱可能な形式ではありません。", Shown(1))
         Assert.StartsWith("確認: 指定されたファイルは、存在しませんがよろしいですか？", Shown(3))
-        Assert.StartsWith("エラー: 入力ファイル「" & missing & "」が見つかりませんでした。", Shown(5))
+        Assert.StartsWith("エラー: 入力ファイル「" & missing & "」が見つかりませんでした。", Shown(4))
     End Sub
 
     <Fact>
@@ -94,7 +94,7 @@ Public Class CsvTests
         Dim before() As String = Nothing
         Dim after() As String = Nothing
         Run(Sub(main)
-                Answer(ChooseFile(source, header:=False), Press(DialogResult.No))
+                Answer(ChooseFile(source, header:=False))
                 main.btnInput.PerformClick()
                 before = Program.Rows(main)
                 Answer(ChooseFile(target), Press(DialogResult.OK))

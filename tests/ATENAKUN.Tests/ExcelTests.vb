@@ -30,7 +30,7 @@ Public Class ExcelTests
         Dim xls As String = Book("in.xls", "一")
         Dim xlsx As String = Book("in.xlsx", "二")
         Run(Sub(main)
-                Answer(ChooseFile(xls), Press(DialogResult.No))
+                Answer(ChooseFile(xls))
                 main.btnInput.PerformClick()
                 Assert.Equal({"1" & vbTab & "001-0001" & vbTab & "北海道札幌市" & vbTab & "北区" & vbTab & vbTab & "山田" & vbTab & "太郎" & vbTab & vbTab & "一",
                               "2" & vbTab & "100-0001" & vbTab & "東京都千代田区" & vbTab & vbTab & vbTab & "佐藤" & vbTab & vbTab & vbTab},
@@ -38,9 +38,9 @@ Public Class ExcelTests
                 Answer(ChooseFile(xlsx), Press(DialogResult.Yes))
                 main.btnInput.PerformClick()
                 Assert.Equal(4, Rows(main).Length)
-                Assert.Equal("1" & vbTab & "001-0001" & vbTab & "北海道札幌市" & vbTab & "北区" & vbTab & vbTab & "山田" & vbTab & "太郎" & vbTab & vbTab & "二", Rows(main)(2))
+                Assert.Equal("3" & vbTab & "001-0001" & vbTab & "北海道札幌市" & vbTab & "北区" & vbTab & vbTab & "山田" & vbTab & "太郎" & vbTab & vbTab & "二", Rows(main)(2))
             End Sub)
-        Assert.StartsWith("確認: 現在の宛名データに追加しますか？", Shown(1))
+        Assert.StartsWith("確認: 現在の宛名データに追加しますか？", Shown(2))
     End Sub
 
     <Fact>
@@ -48,11 +48,11 @@ Public Class ExcelTests
         Reset()
         Dim xls As String = Book("two.xls", "一", "二")
         Run(Sub(main)
-                Answer(ChooseFile(xls), Press(DialogResult.No), Press(DialogResult.No))
+                Answer(ChooseFile(xls), Press(DialogResult.No))
                 main.btnInput.PerformClick()
                 Assert.All(Rows(main), Sub(r) Assert.DoesNotContain("山田", r))
             End Sub)
-        Assert.StartsWith("確認: 複数のシートが存在しますが、一つ目の「一」を選択します。", Shown(2))
+        Assert.StartsWith("確認: 複数のシートが存在しますが、一つ目の「一」を選択します。", Shown(1))
     End Sub
 
     <Fact>
@@ -62,10 +62,10 @@ Public Class ExcelTests
         Run(Sub(main)
                 Dim style As String = IO.Path.Combine(Folder, "AtenaStyle.xml")
                 IO.File.WriteAllText(style, IO.File.ReadAllText(style).Replace("<Item3>4</Item3>", "<Item3>251</Item3>"))
-                Answer(ChooseFile(xls), Press(DialogResult.No), Press(DialogResult.OK))
+                Answer(ChooseFile(xls), Press(DialogResult.OK))
                 main.btnInput.PerformClick()
             End Sub)
-        Assert.StartsWith("エラー: 規定値を超えるカラム位置の指定がありました。「251」", Shown(2))
+        Assert.StartsWith("エラー: 規定値を超えるカラム位置の指定がありました。「251」", Shown(1))
     End Sub
 
     <Fact>

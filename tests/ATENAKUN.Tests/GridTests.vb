@@ -69,6 +69,30 @@ Public Class GridTests
             End Sub)
         Assert.Equal({"1:123-4567:山田", "2:123-4567:山田"}, afterDelete)
         Assert.Equal({"1:123-4567:山田", "2::", "3:123-4567:山田"}, afterInsert)
-        Assert.StartsWith("確認: 選択した行を削除してもよろしいですか？", Shown(2))
+        Assert.StartsWith("確認: 選択した行を削除してもよろしいですか？", Shown(1))
+    End Sub
+
+    ' As a user types into a cell: the caret on it, an edit begun, the text in the editing control, the edit ended.
+    Private Shared Sub Type(ByVal grid As DataGridView, ByVal column As Integer, ByVal row As Integer, ByVal text As String)
+        grid.CurrentCell = grid(column, row)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub RowsTypedIntoTheEmptyGridAreNumberedAndSavedOnClose()
+        Reset()
+        Dim numbers() As String = Nothing
+        Run(Sub(main)
+                Type(main.dgvMeisai, 1, 0, "100-0001")
+                Type(main.dgvMeisai, 2, 0, "Tokyo")
+                Type(main.dgvMeisai, 5, 1, "山田")
+                numbers = {Cell(main, 0, 0), Cell(main, 0, 1)}
+            End Sub)
+        Assert.Equal({"1", "2"}, numbers)
+        Assert.Equal("""100-0001"",""Tokyo"","""","""","""","""","""",""""" & vbCrLf &
+                     """"","""","""","""",""山田"","""","""",""""" & vbCrLf,
+                     IO.File.ReadAllText(IO.Path.Combine(Folder, "AtenaRecent.csv"), Text.Encoding.GetEncoding(932)))
     End Sub
 End Class

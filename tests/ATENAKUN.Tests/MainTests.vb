@@ -19,12 +19,13 @@ Public Class MainTests
     Public Sub FunctionKeysReachTheirButtons()
         Reset()
         Dim link As Boolean
-        Answer(Press(DialogResult.OK), Press(DialogResult.OK),
-               Sub(f) DirectCast(f, CsvForm).btnCansel.PerformClick(),
-               Sub(f) DirectCast(f, CsvForm).btnCansel.PerformClick(),
-               Sub(f) DirectCast(f, PrintPop).btnCansel.PerformClick(),
-               Press(DialogResult.No), Press(DialogResult.OK))
         Run(Sub(main)
+                Fill(main, ThreeAddresses)
+                Answer(Press(DialogResult.OK), Press(DialogResult.OK),
+                       Sub(f) DirectCast(f, CsvForm).btnCansel.PerformClick(),
+                       Sub(f) DirectCast(f, CsvForm).btnCansel.PerformClick(),
+                       Sub(f) DirectCast(f, PrintPop).btnCansel.PerformClick(),
+                       Press(DialogResult.No), Press(DialogResult.OK))
                 For Each k As Keys In {Keys.F3, Keys.F8, Keys.F5, Keys.F6, Keys.F12, Keys.F11}
                     Key(main, k)
                 Next
@@ -32,24 +33,35 @@ Public Class MainTests
                 Key(main, Keys.F1)
             End Sub)
         Assert.True(link)
-        Assert.StartsWith("お願い: 『宛名くん』無料版をご利用いただきありがとうございます。" & vbCrLf & vbCrLf & "申し訳ありませんが、無料版ではこの機能はご利用になれません。", Shown(0))
-        Assert.Equal(Shown(0), Shown(1))
-        Assert.Equal({"『宛名くん』データ取込（CSV,Excel）", "『宛名くん』ＣＳＶ保存", "『宛名くん』ラベル印刷指定"}, Shown.Skip(2).Take(3))
-        Assert.StartsWith("確認: 入力された内容をクリアしますがよろしいですか？", Shown(5))
-        Assert.StartsWith("　ご利用の御礼: 簡単ラベル印刷『宛名くん』を終了します。", Shown(6))
+        Assert.StartsWith("お願い: 『宛名くん』無料版をご利用いただきありがとうございます。" & vbCrLf & vbCrLf & "申し訳ありませんが、無料版ではこの機能はご利用になれません。", Shown(1))
+        Assert.Equal(Shown(1), Shown(2))
+        Assert.Equal({"『宛名くん』データ取込（CSV,Excel）", "『宛名くん』ＣＳＶ保存", "『宛名くん』ラベル印刷指定"}, Shown.Skip(3).Take(3))
+        Assert.StartsWith("確認: 入力された内容をクリアしますがよろしいですか？", Shown(6))
+        Assert.StartsWith("　ご利用の御礼: 簡単ラベル印刷『宛名くん』を終了します。", Shown(7))
     End Sub
 
+    ' Each import replaces the bound table: the grid's rows and the table's must agree for the next one.
     <Fact>
-    Public Sub ClearEmptiesTheGridAfterAsking()
+    Public Sub ThreeRowsAreAppendedReplacedAndClearedAfterAsking()
         Reset()
-        Dim rows() As String = Nothing
+        Dim counts As New List(Of String)
+        Dim open As Boolean
         Run(Sub(main)
-                Fill(main, "1,123-4567,東京都,千代田区,,山田,,,")
+                Fill(main, ThreeAddresses)
+                Dim count As Action = Sub() counts.Add(main.dgvMeisai.Rows.Count - 1 & "/" & Program.Rows(main).Length)
+                For Each append As DialogResult In {DialogResult.Yes, DialogResult.No}
+                    Answer(ChooseFile(IO.Path.Combine(Folder, "fill.csv"), header:=False), Press(append))
+                    main.btnInput.PerformClick()
+                    count()
+                Next
                 Answer(Press(DialogResult.Yes))
                 main.btnClear.PerformClick()
-                rows = Program.Rows(main)
+                count()
+                open = Not main.IsDisposed
             End Sub)
-        Assert.DoesNotContain(rows, Function(r) r.Contains("東京都"))
+        Assert.Equal({"6/6", "3/3", "0/0"}, counts)
+        Assert.True(open)
+        Assert.StartsWith("確認: 入力された内容をクリアしますがよろしいですか？", Shown.Last())
     End Sub
 
     ' Run in a domain of its own: the Application.Exit of its Load would end every later start here.

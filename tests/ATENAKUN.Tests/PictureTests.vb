@@ -4,6 +4,7 @@ Public Class PictureTests
         Reset()
         Dim link As Boolean
         Run(Sub(main)
+                Fill(main, ThreeAddresses)
                 Answer(Sub(f)
                            Dim pop As PrintPop = DirectCast(f, PrintPop)
                            DoubleClick(pop.pbxImage)
@@ -13,7 +14,7 @@ Public Class PictureTests
                 main.btnPrint.PerformClick()
             End Sub)
         Assert.True(link)
-        Assert.StartsWith("お願い: 申し訳ありませんが、無料版では画像の変更はできません。", Shown(1))
+        Assert.StartsWith("お願い: 申し訳ありませんが、無料版では画像の変更はできません。", Shown(2))
     End Sub
 
     ' Behind the free edition's check: PrintPop is opened with the picture flag on.

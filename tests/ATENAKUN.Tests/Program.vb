@@ -71,11 +71,11 @@ Friend Module Program
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(target, {EventArgs.Empty})
     End Sub
 
-    ''' <summary>Fills the grid as a user does: a CSV of these lines imported with the standard style, replacing what is there.</summary>
+    ''' <summary>Fills the empty grid as a user does: a CSV of these lines imported with the standard style.</summary>
     Public Sub Fill(ByVal main As MainForm, ParamArray lines() As String)
         Dim csv As String = IO.Path.Combine(Folder, "fill.csv")
         WriteCsv(csv, lines)
-        Answer(ChooseFile(csv, header:=False), Press(DialogResult.No))
+        Answer(ChooseFile(csv, header:=False))
         main.btnInput.PerformClick()
     End Sub
 
