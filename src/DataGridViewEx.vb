@@ -39,6 +39,52 @@ Public Class DataGridViewEx
         DirectCast(Rows, BoundRowCollection).RemoveFromGrid(Rows(e.RowIndex))
     End Sub
 
+    ' Mono's grid starts an edit on every key message of a letter, its release too, and with Ctrl or Alt
+    ' held, so that the cell's editing box takes Ctrl+C, Ctrl+V or Ctrl+D for itself or an edit begins
+    ' after them; the Windows grid starts one only on a key pressed without Ctrl or Alt.
+    Private NoEditKey As Boolean
+
+    Protected Overrides Function ProcessKeyEventArgs(ByRef m As Message) As Boolean
+        Const WM_KEYDOWN As Integer = &H100, WM_CHAR As Integer = &H102
+        NoEditKey = (m.Msg <> WM_KEYDOWN AndAlso m.Msg <> WM_CHAR) OrElse (ModifierKeys And (Keys.Control Or Keys.Alt)) <> Keys.None
+        Try
+            Return MyBase.ProcessKeyEventArgs(m)
+        Finally
+            NoEditKey = False
+        End Try
+    End Function
+
+    Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+        MyBase.OnCellBeginEdit(e)
+        If NoEditKey Then e.Cancel = True
+    End Sub
+
+    ' A left click on a row header makes that row current, as on Windows, where mono's grid only selects
+    ' it; the selection that mono clears on the way is kept. A right click leaves selection and caret
+    ' as they are and opens the menu that CellContextMenuStripNeeded hands, an event mono never raises.
+    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        If e.Button = MouseButtons.Right Then Return
+        Dim hit As HitTestInfo = HitTest(e.X, e.Y)
+        If hit.Type = DataGridViewHitTestType.RowHeader Then
+            Dim selected(SelectedRows.Count - 1) As DataGridViewRow
+            SelectedRows.CopyTo(selected, 0)
+            SetCurrentCellAddressCore(Math.Max(CurrentCellAddress.X, 0), hit.RowIndex, True, False, False)
+            For Each row As DataGridViewRow In selected
+                row.Selected = True
+            Next
+        End If
+        MyBase.OnMouseDown(e)
+    End Sub
+
+    Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+        MyBase.OnMouseUp(e)
+        If e.Button <> MouseButtons.Right Then Return
+        Dim hit As HitTestInfo = HitTest(e.X, e.Y)
+        Dim needed As New DataGridViewCellContextMenuStripNeededEventArgs(hit.ColumnIndex, hit.RowIndex)
+        OnCellContextMenuStripNeeded(needed)
+        If needed.ContextMenuStrip IsNot Nothing Then needed.ContextMenuStrip.Show(Me, e.Location)
+    End Sub
+
     Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
         Return New BoundRowCollection(Me)
     End Function

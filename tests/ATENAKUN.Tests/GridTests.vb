@@ -7,11 +7,26 @@ Public Class GridTests
         Next
     End Sub
 
-    ' As a click on a row header does: the row becomes current and selected.
-    Private Shared Sub SelectRow(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.ClearSelection()
-        grid.CurrentCell = grid(1, row)
-        grid.Rows(row).Selected = True
+    ' As a click on a row header reaches the grid: its mouse handling at a point of the header (column -1).
+    Private Shared Sub ClickRowHeader(ByVal grid As DataGridView, ByVal row As Integer, Optional ByVal button As MouseButtons = MouseButtons.Left)
+        Dim bounds As Drawing.Rectangle = grid.GetRowDisplayRectangle(row, False)
+        Dim e As New MouseEventArgs(button, 1, grid.RowHeadersWidth \ 2, bounds.Y + bounds.Height \ 2, 0)
+        For Each name As String In {"OnMouseDown", "OnMouseUp"}
+            GetType(Control).GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {e})
+        Next
+    End Sub
+
+    ' As a key reaches the grid: its press and release messages through the grid's own key processing.
+    ' With control, Ctrl is held in mono's keyboard state, where the grid reads it, and let go before
+    ' the key is, as xdotool does.
+    Private Shared Sub Stroke(ByVal grid As DataGridView, ByVal key As Keys, Optional ByVal control As Boolean = False)
+        Dim keyboard As Object = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
+        Dim state() As Byte = keyboard.GetType().GetField("key_state_table", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(keyboard)
+        Dim process As Reflection.MethodInfo = GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        state(Keys.ControlKey) = If(control, &H80, 0)
+        process.Invoke(grid, {Message.Create(grid.Handle, &H100, New IntPtr(key), IntPtr.Zero)})
+        state(Keys.ControlKey) = 0
+        process.Invoke(grid, {Message.Create(grid.Handle, &H101, New IntPtr(key), IntPtr.Zero)})
     End Sub
 
     Private Shared Function Cell(ByVal main As MainForm, ByVal column As Integer, ByVal row As Integer) As String
@@ -25,48 +40,58 @@ Public Class GridTests
                 Fill(main, ThreeAddresses)
                 Dim grid As DataGridView = main.dgvMeisai
                 SelectCells(grid, 0, 1, 2)
-                Key(grid, Keys.Control Or Keys.C)
+                Stroke(grid, Keys.C, control:=True)
                 Assert.Equal("123-4567" & vbTab & "東京都", Clipboard.GetText().TrimEnd(ControlChars.Cr, ControlChars.Lf))
                 SelectCells(grid, 2, 1)
-                Key(grid, Keys.Control Or Keys.V)
+                Stroke(grid, Keys.V, control:=True)
                 Assert.Equal({"123-4567", "東京都"}, {Cell(main, 1, 2), Cell(main, 2, 2)})
                 SelectCells(grid, 1, 5)
-                Key(grid, Keys.Control Or Keys.X)
+                Stroke(grid, Keys.X, control:=True)
                 SelectCells(grid, 0, 7)
-                Key(grid, Keys.Control Or Keys.V)
+                Stroke(grid, Keys.V, control:=True)
                 Assert.Equal("佐藤", Cell(main, 7, 0))
                 SelectCells(grid, 1, 2, 3)
-                Key(grid, Keys.Control Or Keys.D)
+                Stroke(grid, Keys.D, control:=True)
+                Assert.False(grid.IsCurrentCellInEditMode)
                 SelectCells(grid, 0, 5)
-                Key(grid, Keys.Delete)
+                Stroke(grid, Keys.Delete)
                 Assert.Equal({"", "", ""}, {Cell(main, 2, 1), Cell(main, 3, 1), Cell(main, 5, 0)})
                 SelectCells(grid, 2, 3)
-                Key(grid, Keys.Control Or Keys.Home)
+                Stroke(grid, Keys.Home, control:=True)
                 Assert.Equal(0, grid.CurrentCellAddress.Y)
             End Sub)
     End Sub
 
     <Fact>
-    Public Sub RowsAreCopiedDeletedAndInsertedFromTheMenuAndRenumbered()
+    Public Sub RowsAreCopiedAndPastedFromTheirHeadersDeletedAndInsertedFromTheMenuAndRenumbered()
         Reset()
+        Dim afterPaste() As String = Nothing
+        Dim menu As Boolean
         Dim afterDelete() As String = Nothing
         Dim afterInsert() As String = Nothing
         Run(Sub(main)
                 Fill(main, ThreeAddresses)
                 Dim grid As DataGridView = main.dgvMeisai
                 Dim rows As Func(Of String()) = Function() Enumerable.Range(0, grid.Rows.Count - 1).Select(Function(i) Cell(main, 0, i) & ":" & Cell(main, 1, i) & ":" & Cell(main, 5, i)).ToArray()
-                SelectRow(grid, 0)
-                main.ToolStripMenuItem1.PerformClick()
-                SelectRow(grid, 2)
-                main.ToolStripMenuItem2.PerformClick()
-                SelectRow(grid, 1)
+                ClickRowHeader(grid, 0)
+                Stroke(grid, Keys.C, control:=True)
+                ClickRowHeader(grid, 2)
+                Stroke(grid, Keys.V, control:=True)
+                afterPaste = Program.Rows(main)
+                ClickRowHeader(grid, 1)
+                ClickRowHeader(grid, 1, MouseButtons.Right)
+                menu = main.ContextMenuStrip1.Visible
+                main.ContextMenuStrip1.Close()
                 Answer(Press(DialogResult.OK))
                 main.ToolStripMenuItem4.PerformClick()
                 afterDelete = rows()
-                SelectRow(grid, 1)
+                ClickRowHeader(grid, 1)
                 main.ToolStripMenuItem3.PerformClick()
                 afterInsert = rows()
             End Sub)
+        Dim first As String = "123-4567" & vbTab & "東京都" & vbTab & "千代田区" & vbTab & vbTab & "山田" & vbTab & vbTab & vbTab
+        Assert.Equal({"1" & vbTab & first, "2" & vbTab & "100-0001" & vbTab & "大阪府" & vbTab & "北区" & vbTab & vbTab & "佐藤" & vbTab & "花子" & vbTab & vbTab & "備考", "3" & vbTab & first}, afterPaste)
+        Assert.True(menu)
         Assert.Equal({"1:123-4567:山田", "2:123-4567:山田"}, afterDelete)
         Assert.Equal({"1:123-4567:山田", "2::", "3:123-4567:山田"}, afterInsert)
         Assert.StartsWith("確認: 選択した行を削除してもよろしいですか？", Shown(1))
