@@ -25,9 +25,15 @@ Public Class DataGridViewEx
 
     ' Mono's grid calls AddNew on the data source whenever the caret enters the new-entry row, loses
     ' count of that item and keeps grid rows that no data row stands behind. Here the new-entry row of a
-    ' bound grid stays unbound until a value is typed into it (OnCellValidating).
+    ' bound grid stays unbound until a value is typed into it (OnCellValidating). The binding has no
+    ' position for that row, and mono's grid follows the binding to the last data row on the way, so
+    ' the caret is put back on the new-entry row.
     Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
-        If BoundList Is Nothing Then MyBase.OnUserAddedRow(e)
+        If BoundList Is Nothing Then
+            MyBase.OnUserAddedRow(e)
+        ElseIf CurrentCellAddress.Y <> e.Row.Index Then
+            CurrentCell = Me(CurrentCellAddress.X, e.Row.Index)
+        End If
     End Sub
 
     ' A value typed into the new-entry row goes to the data row at the row's index: that row is added
@@ -64,16 +70,15 @@ Public Class DataGridViewEx
     ' as they are and opens the menu that CellContextMenuStripNeeded hands, an event mono never raises.
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
         If e.Button = MouseButtons.Right Then Return
-        Dim hit As HitTestInfo = HitTest(e.X, e.Y)
-        If hit.Type = DataGridViewHitTestType.RowHeader Then
-            Dim selected(SelectedRows.Count - 1) As DataGridViewRow
-            SelectedRows.CopyTo(selected, 0)
-            SetCurrentCellAddressCore(Math.Max(CurrentCellAddress.X, 0), hit.RowIndex, True, False, False)
-            For Each row As DataGridViewRow In selected
-                row.Selected = True
-            Next
-        End If
         MyBase.OnMouseDown(e)
+        Dim hit As HitTestInfo = HitTest(e.X, e.Y)
+        If hit.Type <> DataGridViewHitTestType.RowHeader Then Return
+        Dim selected(SelectedRows.Count - 1) As DataGridViewRow
+        SelectedRows.CopyTo(selected, 0)
+        SetCurrentCellAddressCore(Math.Max(CurrentCellAddress.X, 0), hit.RowIndex, True, False, False)
+        For Each row As DataGridViewRow In selected
+            row.Selected = True
+        Next
     End Sub
 
     Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)

@@ -111,13 +111,15 @@ Public Class GridTests
         Dim numbers() As String = Nothing
         Run(Sub(main)
                 Type(main.dgvMeisai, 1, 0, "100-0001")
-                Type(main.dgvMeisai, 2, 0, "Tokyo")
                 Type(main.dgvMeisai, 5, 1, "山田")
-                numbers = {Cell(main, 0, 0), Cell(main, 0, 1)}
+                Type(main.dgvMeisai, 2, 0, "Tokyo")
+                Type(main.dgvMeisai, 8, 2, "メモ")
+                numbers = {Cell(main, 0, 0), Cell(main, 0, 1), Cell(main, 0, 2)}
             End Sub)
-        Assert.Equal({"1", "2"}, numbers)
+        Assert.Equal({"1", "2", "3"}, numbers)
         Assert.Equal("""100-0001"",""Tokyo"","""","""","""","""","""",""""" & vbCrLf &
-                     """"","""","""","""",""山田"","""","""",""""" & vbCrLf,
+                     """"","""","""","""",""山田"","""","""",""""" & vbCrLf &
+                     """"","""","""","""","""","""","""",""メモ""" & vbCrLf,
                      IO.File.ReadAllText(IO.Path.Combine(Folder, "AtenaRecent.csv"), Text.Encoding.GetEncoding(932)))
     End Sub
 End Class
