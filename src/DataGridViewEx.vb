@@ -60,6 +60,17 @@ Public Class DataGridViewEx
         End Try
     End Function
 
+    ' While a cell is edited, mono's grid keeps every key that the cell's editing box wants (F1 to F12
+    ' too) from the form; the Windows grid first hands it on to its parent, and so to the form's
+    ' KeyPreview (MainForm's function keys).
+    Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+        Const WM_KEYDOWN As Integer = &H100
+        Dim editing As IDataGridViewEditingControl = TryCast(EditingControl, IDataGridViewEditingControl)
+        If m.Msg <> WM_KEYDOWN OrElse Not IsCurrentCellInEditMode OrElse editing Is Nothing OrElse Not editing.EditingControlWantsInputKey(CType(m.WParam.ToInt32(), Keys) Or ModifierKeys, False) Then Return MyBase.ProcessKeyPreview(m)
+        Dim message() As Object = {m}
+        Return Parent IsNot Nothing AndAlso CBool(GetType(Control).GetMethod("ProcessKeyPreview", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Parent, message))
+    End Function
+
     Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
         MyBase.OnCellBeginEdit(e)
         If NoEditKey Then e.Cancel = True

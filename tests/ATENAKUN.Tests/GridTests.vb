@@ -16,17 +16,18 @@ Public Class GridTests
         Next
     End Sub
 
-    ' As a key reaches the grid: its press and release messages through the grid's own key processing.
+    ' As a key reaches a control (the grid, a cell's editing box): its press and release messages through
+    ' the control's own key processing.
     ' With control, Ctrl is held in mono's keyboard state, where the grid reads it, and let go before
     ' the key is, as xdotool does.
-    Private Shared Sub Stroke(ByVal grid As DataGridView, ByVal key As Keys, Optional ByVal control As Boolean = False)
+    Private Shared Sub Stroke(ByVal target As Control, ByVal key As Keys, Optional ByVal control As Boolean = False)
         Dim keyboard As Object = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)
         Dim state() As Byte = keyboard.GetType().GetField("key_state_table", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(keyboard)
         Dim process As Reflection.MethodInfo = GetType(Control).GetMethod("ProcessKeyMessage", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         state(Keys.ControlKey) = If(control, &H80, 0)
-        process.Invoke(grid, {Message.Create(grid.Handle, &H100, New IntPtr(key), IntPtr.Zero)})
+        process.Invoke(target, {Message.Create(target.Handle, &H100, New IntPtr(key), IntPtr.Zero)})
         state(Keys.ControlKey) = 0
-        process.Invoke(grid, {Message.Create(grid.Handle, &H101, New IntPtr(key), IntPtr.Zero)})
+        process.Invoke(target, {Message.Create(target.Handle, &H101, New IntPtr(key), IntPtr.Zero)})
     End Sub
 
     Private Shared Function Cell(ByVal main As MainForm, ByVal column As Integer, ByVal row As Integer) As String
@@ -95,6 +96,24 @@ Public Class GridTests
         Assert.Equal({"1:123-4567:山田", "2:123-4567:山田"}, afterDelete)
         Assert.Equal({"1:123-4567:山田", "2::", "3:123-4567:山田"}, afterInsert)
         Assert.StartsWith("確認: 選択した行を削除してもよろしいですか？", Shown(1))
+    End Sub
+
+    ' F5 pressed in the cell's editing box, as it reaches that box, goes to the form's KeyPreview.
+    <Fact>
+    Public Sub AFunctionKeyReachesTheFormWhileACellIsEdited()
+        Reset()
+        Dim edited As Boolean
+        Run(Sub(main)
+                Dim grid As DataGridView = main.dgvMeisai
+                grid.CurrentCell = grid(1, 0)
+                grid.BeginEdit(True)
+                grid.EditingControl.Text = "100-0001"
+                edited = grid.IsCurrentCellInEditMode
+                Answer(Sub(f) DirectCast(f, CsvForm).btnCansel.PerformClick())
+                Stroke(grid.EditingControl, Keys.F5)
+            End Sub)
+        Assert.True(edited)
+        Assert.Equal("『宛名くん』データ取込（CSV,Excel）", Assert.Single(Shown))
     End Sub
 
     ' As a user types into a cell: the caret on it, an edit begun, the text in the editing control, the edit ended.
