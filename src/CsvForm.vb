@@ -7,6 +7,10 @@ Imports log4net
 ''' afterwards.
 ''' </summary>
 Public Class CsvForm
+    ' Mono leaves the form's MinimumSize and MaximumSize as designed when it scales the form (ScaleSizeLimits).
+    Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+        ScaleSizeLimits(Me, factor, Sub() MyBase.ScaleControl(factor, specified))
+    End Sub
 
 #Region "宣言"
 

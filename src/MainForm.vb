@@ -9,6 +9,10 @@ Imports Microsoft.VisualBasic.FileIO
 ''' clipboard and row-edit operations, plus autosave on close.
 ''' </summary>
 Public Class MainForm
+    ' Mono leaves the form's MinimumSize and MaximumSize as designed when it scales the form (ScaleSizeLimits).
+    Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+        ScaleSizeLimits(Me, factor, Sub() MyBase.ScaleControl(factor, specified))
+    End Sub
 
     '
     '---------------------------------------------------------------------------

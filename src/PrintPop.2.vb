@@ -11,6 +11,10 @@ Imports ATENAKUN.BL.BLCommon
 
 Partial Public Class PrintPop
     Inherits System.Windows.Forms.Form
+    ' Mono leaves the form's MinimumSize and MaximumSize as designed when it scales the form (ScaleSizeLimits).
+    Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+        ScaleSizeLimits(Me, factor, Sub() MyBase.ScaleControl(factor, specified))
+    End Sub
 
     '---------<< エリア内定義 >>-------------------------------------------------
     Private log As ILog = log4net.LogManager.GetLogger(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType)

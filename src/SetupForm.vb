@@ -1,5 +1,10 @@
 Imports System.Runtime.InteropServices
 Public Class SetupForm
+    ' Mono leaves the form's MinimumSize and MaximumSize as designed when it scales the form (ScaleSizeLimits).
+    Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+        ScaleSizeLimits(Me, factor, Sub() MyBase.ScaleControl(factor, specified))
+    End Sub
+
     ''' <summary>
     ''' RetCd starts at -1, the value every exit path in this form reports.
     ''' </summary>

@@ -2,6 +2,10 @@ Imports System.IO
 
 
 Public Class VerForm
+    ' Mono leaves the form's MinimumSize and MaximumSize as designed when it scales the form (ScaleSizeLimits).
+    Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+        ScaleSizeLimits(Me, factor, Sub() MyBase.ScaleControl(factor, specified))
+    End Sub
 
 #Region "定数宣言"
     ''' <summary>

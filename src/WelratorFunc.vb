@@ -712,4 +712,20 @@ Public Class WelratorFunc
 
 #End Region
 
+#Region "ScaleSizeLimits"
+    '====================================================================
+    '   A form's ScaleControl (scale) scales it by factor, and its MinimumSize and MaximumSize with it,
+    '   as on Windows. Mono scales a form for its font (DejaVu Sans in place of MS UI Gothic) but leaves
+    '   them as designed, and a window manager holds the window to them, cutting it off.
+    '====================================================================
+    Public Shared Sub ScaleSizeLimits(ByVal form As Form, ByVal factor As SizeF, ByVal scale As Action)
+        Dim border As Size = form.Size - form.ClientSize
+        Dim limits() As Size = {form.MinimumSize, form.MaximumSize}
+        Dim scaled As Func(Of Size, Size) = Function(s) If(s.IsEmpty, s, New Size(CInt((s.Width - border.Width) * factor.Width) + border.Width, CInt((s.Height - border.Height) * factor.Height) + border.Height))
+        scale()
+        form.MaximumSize = scaled(limits(1))
+        form.MinimumSize = scaled(limits(0))
+    End Sub
+#End Region
+
 End Class
