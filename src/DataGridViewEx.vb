@@ -7,6 +7,7 @@ Public Class DataGridViewEx
     Inherits DataGridView
 
     Private BoundList As System.ComponentModel.IBindingList
+    Private Const WM_KEYDOWN As Integer = &H100
 
     ' MainForm renumbers the No column on RowsAdded; mono's grid raises that event for none of the rows
     ' that its data source binds or adds, so the grid raises it for them here.
@@ -51,7 +52,7 @@ Public Class DataGridViewEx
     Private NoEditKey As Boolean
 
     Protected Overrides Function ProcessKeyEventArgs(ByRef m As Message) As Boolean
-        Const WM_KEYDOWN As Integer = &H100, WM_CHAR As Integer = &H102
+        Const WM_CHAR As Integer = &H102
         NoEditKey = (m.Msg <> WM_KEYDOWN AndAlso m.Msg <> WM_CHAR) OrElse (ModifierKeys And (Keys.Control Or Keys.Alt)) <> Keys.None
         Try
             Return MyBase.ProcessKeyEventArgs(m)
@@ -64,7 +65,6 @@ Public Class DataGridViewEx
     ' too) from the form; the Windows grid first hands it on to its parent, and so to the form's
     ' KeyPreview (MainForm's function keys).
     Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
-        Const WM_KEYDOWN As Integer = &H100
         Dim editing As IDataGridViewEditingControl = TryCast(EditingControl, IDataGridViewEditingControl)
         If m.Msg <> WM_KEYDOWN OrElse Not IsCurrentCellInEditMode OrElse editing Is Nothing OrElse Not editing.EditingControlWantsInputKey(CType(m.WParam.ToInt32(), Keys) Or ModifierKeys, False) Then Return MyBase.ProcessKeyPreview(m)
         Dim message() As Object = {m}

@@ -720,11 +720,11 @@ Public Class WelratorFunc
     '====================================================================
     Public Shared Sub ScaleSizeLimits(ByVal form As Form, ByVal factor As SizeF, ByVal scale As Action)
         Dim border As Size = form.Size - form.ClientSize
-        Dim limits() As Size = {form.MinimumSize, form.MaximumSize}
+        Dim minimum As Size = form.MinimumSize, maximum As Size = form.MaximumSize
         Dim scaled As Func(Of Size, Size) = Function(s) If(s.IsEmpty, s, New Size(CInt((s.Width - border.Width) * factor.Width) + border.Width, CInt((s.Height - border.Height) * factor.Height) + border.Height))
         scale()
-        form.MaximumSize = scaled(limits(1))
-        form.MinimumSize = scaled(limits(0))
+        form.MaximumSize = scaled(maximum)
+        form.MinimumSize = scaled(minimum)
     End Sub
 #End Region
 
