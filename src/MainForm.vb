@@ -328,6 +328,9 @@ Public Class MainForm
     '
     Private Sub Mainform_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'params:KeyEventArgs e
+        ' On Windows PerformClick first validates the grid, which ends a cell's edit and puts the typed value
+        ' into the row before the handler reads it; mono's PerformClick does not, so the edit is ended here.
+        If Array.IndexOf({Keys.F1, Keys.F3, Keys.F5, Keys.F6, Keys.F8, Keys.F11, Keys.F12}, e.KeyCode) >= 0 Then Me.dgvMeisai.EndEdit()
         Select Case e.KeyCode
             ' The keys go through PerformClick, so the licence checks and confirmations in the
             ' button handlers apply to them too.

@@ -17,7 +17,8 @@ Public Class GridTests
     End Sub
 
     ' As a key reaches a control (the grid, a cell's editing box): its press and release messages through
-    ' the control's own key processing.
+    ' the control's own key processing; the release only if the key left the control there (a function
+    ' key ends a cell's edit, and mono disposes of the editing box).
     ' With control, Ctrl is held in mono's keyboard state, where the grid reads it, and let go before
     ' the key is, as xdotool does.
     Private Shared Sub Stroke(ByVal target As Control, ByVal key As Keys, Optional ByVal control As Boolean = False)
@@ -27,7 +28,7 @@ Public Class GridTests
         state(Keys.ControlKey) = If(control, &H80, 0)
         process.Invoke(target, {Message.Create(target.Handle, &H100, New IntPtr(key), IntPtr.Zero)})
         state(Keys.ControlKey) = 0
-        process.Invoke(target, {Message.Create(target.Handle, &H101, New IntPtr(key), IntPtr.Zero)})
+        If Not target.IsDisposed Then process.Invoke(target, {Message.Create(target.Handle, &H101, New IntPtr(key), IntPtr.Zero)})
     End Sub
 
     Private Shared Function Cell(ByVal main As MainForm, ByVal column As Integer, ByVal row As Integer) As String
@@ -98,21 +99,27 @@ Public Class GridTests
         Assert.StartsWith("確認: 選択した行を削除してもよろしいですか？", Shown(1))
     End Sub
 
-    ' F5 pressed in the cell's editing box, as it reaches that box, goes to the form's KeyPreview.
+    ' F5 pressed in the cell's editing box, as it reaches that box, goes to the form's KeyPreview, and the
+    ' import window opens with the typed text already the row's value.
     <Fact>
     Public Sub AFunctionKeyReachesTheFormWhileACellIsEdited()
         Reset()
         Dim edited As Boolean
+        Dim typed As String = Nothing
         Run(Sub(main)
                 Dim grid As DataGridView = main.dgvMeisai
                 grid.CurrentCell = grid(1, 0)
                 grid.BeginEdit(True)
                 grid.EditingControl.Text = "100-0001"
                 edited = grid.IsCurrentCellInEditMode
-                Answer(Sub(f) DirectCast(f, CsvForm).btnCansel.PerformClick())
+                Answer(Sub(f)
+                           typed = Convert.ToString(main.dgvMeisai(1, 0).Value)
+                           DirectCast(f, CsvForm).btnCansel.PerformClick()
+                       End Sub)
                 Stroke(grid.EditingControl, Keys.F5)
             End Sub)
         Assert.True(edited)
+        Assert.Equal("100-0001", typed)
         Assert.Equal("『宛名くん』データ取込（CSV,Excel）", Assert.Single(Shown))
     End Sub
 
