@@ -474,6 +474,8 @@ Partial Public Class PrintPop
             If PreviewFlg Then        ' 印刷プレビュー
                 AtenaPreview.CrystalReportViewer1.ReportSource = crReportDocument1
                 Call AtenaPreview.CrystalReportViewer1.Zoom(2)
+                ' Owned by the main window, so it stays above it when this dialog ends and the main window is activated.
+                AtenaPreview.Owner = Pv_AtenaGrid.FindForm()
                 Call AtenaPreview.Show()
             Else                        ' 宛名印刷
                 ' Arguments: 1 copy, collated, pages 1 to 2 only.

@@ -4,6 +4,7 @@ Public Class PrintTests
     ' The rows that the preview window got, each as its 郵便番号 and 宛名１.
     Private Shared Function Report() As String()
         Dim preview As AtenaPreview = Application.OpenForms.OfType(Of AtenaPreview)().Single()
+        Assert.IsType(Of MainForm)(preview.Owner) ' so a window manager keeps it above the main window
         Dim rows As DataTable = CType(preview.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).DataSource.Tables(0)
         preview.Close()
         Return rows.Rows.Cast(Of DataRow)().Select(Function(r) r(0).ToString() & "|" & r(4).ToString()).ToArray()
