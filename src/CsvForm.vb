@@ -177,11 +177,9 @@ Public Class CsvForm
             '様式設定ファイル確認(宛名用(IBS0040.xml))---------------------------------------------------------
             If File.Exists(FormXmlPath) Then '呼び出し元にロックかけているのでチェック等不要と思われるが一応
 
-                'ファイル自体が更新されているとアクセス出来ないので、更新時間をいじってキックする
-                File.Move(FormXmlPath, FormXmlPath + ".bak")
-                ' Between these two moves the settings file is absent under its own name. An
-                ' IOException from either move goes to the handler below.
-                File.Move(FormXmlPath + ".bak", FormXmlPath)
+                ' Opening the file with no sharing throws an IOException while another process
+                ' holds it open; that goes to the handler below.
+                File.Open(FormXmlPath, FileMode.Open, FileAccess.Read, FileShare.None).Close()
 
             Else
 
@@ -356,7 +354,11 @@ Public Class CsvForm
             txtFileName.BackColor = Color.White
 
             '入力チェック（様式）
-            If Trim(cmbStyleSelect.Text) = String.Empty Then
+            ' A name typed rather than picked leaves SelectedIndex at -1: the entry of that name is
+            ' taken, and a name that is not in the list counts as no style chosen.
+            Dim TypedIndex As Integer = cmbStyleSelect.FindStringExact(cmbStyleSelect.Text)
+            If cmbStyleSelect.SelectedIndex < 0 And TypedIndex > 0 Then cmbStyleSelect.SelectedIndex = TypedIndex
+            If Trim(cmbStyleSelect.Text) = String.Empty Or cmbStyleSelect.SelectedIndex < 0 Then
 
                 If InOutKbn = Pc_Input Then
                     cmbStyleSelect.BackColor = Color.SpringGreen
@@ -491,9 +493,6 @@ Public Class CsvForm
 
             StyleName = cmbStyleSelect.Text
             FileName = txtFileName.Text
-            ' SelectedIndex is -1 when the text was typed rather than picked from the list;
-            ' AtenaNoAr(-1) then throws, and the catch returns Pc_Error after the settings file
-            ' has already been written.
             StyleNo = AtenaNoAr(cmbStyleSelect.SelectedIndex)
             TitleFlg = cbxTitleflg.Checked
 

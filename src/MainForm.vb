@@ -389,16 +389,16 @@ Public Class MainForm
 
             ' Rows 0 to Count - 2 are the data rows; the last grid row is the new-entry row.
             ' Column 0 (No) is left out, so on the next start field 0 goes to 郵便番号 and the numbers
-            ' are rebuilt.
+            ' are rebuilt. A double quote in a value is doubled, as the reader in MainForm_Load expects.
             For utCnt1 = 0 To dgvMeisai.Rows.Count - 2
                 For utCnt2 = 1 To dgvMeisai.Columns.Count - 1
                     If utCnt2 = 1 Then
-                        utLine.Append(Chr(34) + dgvMeisai.Rows(utCnt1).Cells(utCnt2).Value.ToString() + Chr(34))
+                        utLine.Append(Chr(34) + dgvMeisai.Rows(utCnt1).Cells(utCnt2).Value.ToString().Replace(Chr(34), Chr(34) + Chr(34)) + Chr(34))
                     Else
                         If utCnt2 = dgvMeisai.Columns.Count - 1 Then
-                            utLine.Append("," + Chr(34) + dgvMeisai.Rows(utCnt1).Cells(utCnt2).Value.ToString() + Chr(34) + ControlChars.CrLf)
+                            utLine.Append("," + Chr(34) + dgvMeisai.Rows(utCnt1).Cells(utCnt2).Value.ToString().Replace(Chr(34), Chr(34) + Chr(34)) + Chr(34) + ControlChars.CrLf)
                         Else
-                            utLine.Append("," + Chr(34) + dgvMeisai.Rows(utCnt1).Cells(utCnt2).Value.ToString() + Chr(34))
+                            utLine.Append("," + Chr(34) + dgvMeisai.Rows(utCnt1).Cells(utCnt2).Value.ToString().Replace(Chr(34), Chr(34) + Chr(34)) + Chr(34))
                         End If
                     End If
                 Next
@@ -940,6 +940,10 @@ Public Class MainForm
                     Clipboard.SetDataObject(dgvMeisai.GetClipboardContent())
                     Clipboard.SetDataObject(Clipboard.GetData(DataFormats.UnicodeText))
                     Pv_CopyMode = False
+                    ' The cut cells are emptied once their text is on the clipboard.
+                    For Each column In dgvMeisai.SelectedCells
+                        column.Value = String.Empty
+                    Next
                     e.Handled = True
                 End If
                 '
@@ -1186,7 +1190,8 @@ Public Class MainForm
                 Dim valCol As Integer = 1
                 ' Each clipboard line is one grid row. Field 0 is skipped: when whole rows are
                 ' copied, it holds the No column, and that column is renumbered anyway. Fields
-                ' from index 1 fill columns 1 to 8 in order.
+                ' from index 1 fill columns 1 to 8 in order; columns past a short line's last field
+                ' are emptied.
                 For I = 1 To dRow.Cells.Count - 1
                     '
                     '   郵便番号チェック
@@ -1197,7 +1202,7 @@ Public Class MainForm
                         End If
                     End If
 
-                    If I > valList.Length Then
+                    If valCol >= valList.Length Then
                         dRow.Cells(I).Value = String.Empty
                     Else
                         dRow.Cells(I).Value = valList(valCol)
@@ -1226,12 +1231,12 @@ NextRow1:
         Dim dgr As DataGridViewRow
         Try
             Select_Row_Count = 0
-            Select_Min_Row = 0
+            Select_Min_Row = -1
             For Each dgr In dgvMeisai.SelectedRows
                 If dgr.IsNewRow = False Then
                     Select_Row_Count = Select_Row_Count + 1
-                    ' Select_Min_Row = 0 stands for "not yet set".
-                    If dgr.Index < Select_Min_Row Or Select_Min_Row = 0 Then
+                    ' Select_Min_Row = -1 stands for "not yet set".
+                    If dgr.Index < Select_Min_Row Or Select_Min_Row = -1 Then
                         Select_Min_Row = dgr.Index
                     End If
                 End If
@@ -1676,11 +1681,15 @@ NextRow1:
             CsvParse.HasFieldsEnclosedInQuotes = True
             CsvParse.TrimWhiteSpace = True
 
-            Do Until CsvParse.EndOfData
-                CsvFields = CsvParse.ReadFields()
-                CsvAreaList.Add(CsvFields)
-            Loop
-            CsvParse.Close()
+            ' The file is closed also when a line cannot be read.
+            Try
+                Do Until CsvParse.EndOfData
+                    CsvFields = CsvParse.ReadFields()
+                    CsvAreaList.Add(CsvFields)
+                Loop
+            Finally
+                CsvParse.Close()
+            End Try
             '
             '   グリッド内容読込み
             '
@@ -2187,9 +2196,9 @@ NextRow1:
                 Next
                 ' Positions no column maps to stay empty because they are cleared for each row. If
                 ' two columns map to the same position, the higher column index wins, because it
-                ' is written later.
+                ' is written later. A double quote in a value is doubled inside its quoted field.
                 For J = 0 To dgvMeisai.Columns.Count - 1
-                    utOutput(utItem(J)) = dgvMeisai.Rows(R).Cells(J).Value.ToString()
+                    utOutput(utItem(J)) = dgvMeisai.Rows(R).Cells(J).Value.ToString().Replace(Chr(34), Chr(34) + Chr(34))
                 Next
 
                 For I = 1 To utMaxItem

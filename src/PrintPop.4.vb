@@ -448,26 +448,25 @@ Partial Public Class PrintPop
             ' ワンポイント画像サイズ設定
             If Pv_ImgFlg = True Then
                 Dim imageFile As String = Pv_ImgFile
-                Dim fs As New FileStream(imageFile, FileMode.Open)
-                Dim mgrImage As Image = System.Drawing.Image.FromStream(fs)
-                ' Converts the image size from pixels to twips (inch * 1440), the unit of the
-                ' report object. For example, 300 px at 96 dpi gives 300 / 96 * 1440 = 4500.
-                Dim Xfloat As Single = mgrImage.Width / mgrImage.HorizontalResolution * 1440
-                Dim Yfloat As Single = mgrImage.Height / mgrImage.VerticalResolution * 1440
-                Dim Wrate As Single = crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Width / Xfloat
-                Dim Hrate As Single = crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Height / Yfloat
+                Using fs As New FileStream(imageFile, FileMode.Open), mgrImage As Image = System.Drawing.Image.FromStream(fs)
+                    ' Converts the image size from pixels to twips (inch * 1440), the unit of the
+                    ' report object. For example, 300 px at 96 dpi gives 300 / 96 * 1440 = 4500.
+                    Dim Xfloat As Single = mgrImage.Width / mgrImage.HorizontalResolution * 1440
+                    Dim Yfloat As Single = mgrImage.Height / mgrImage.VerticalResolution * 1440
+                    Dim Wrate As Single = crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Width / Xfloat
+                    Dim Hrate As Single = crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Height / Yfloat
 
-                ' The smaller of the two ratios is used, so the image fits inside the "画像" box and
-                ' keeps its aspect ratio. For example, a 1440 x 1440 box and a 4500 x 2250 image
-                ' give Wrate 0.32 and Hrate 0.64, so 0.32 is used and the result is 1440 x 720.
-                If Wrate > Hrate Then
-                    crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Width = CInt(Xfloat * Hrate)
-                    crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Height = CInt(Yfloat * Hrate)
-                Else
-                    crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Width = CInt(Xfloat * Wrate)
-                    crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Height = CInt(Yfloat * Wrate)
-                End If
-                fs.Close()
+                    ' The smaller of the two ratios is used, so the image fits inside the "画像" box and
+                    ' keeps its aspect ratio. For example, a 1440 x 1440 box and a 4500 x 2250 image
+                    ' give Wrate 0.32 and Hrate 0.64, so 0.32 is used and the result is 1440 x 720.
+                    If Wrate > Hrate Then
+                        crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Width = CInt(Xfloat * Hrate)
+                        crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Height = CInt(Yfloat * Hrate)
+                    Else
+                        crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Width = CInt(Xfloat * Wrate)
+                        crReportDocument1.ReportDefinition.ReportObjects.Item("画像").Height = CInt(Yfloat * Wrate)
+                    End If
+                End Using
             End If
 
             '印刷

@@ -52,10 +52,11 @@ Public Class SetupForm
                     Me.SelectNextControl(Me.ActiveControl, Not e.Shift, True, True, True)
                 End If
                 ' Selects all text in the control that now has focus, so typing replaces it. The
-                ' first three letters of the control's name decide the cast.
+                ' first three letters of the control's name decide the cast; a check box or a
+                ' button has no text to select.
                 If Me.ActiveControl.Name.Substring(0, 3) = "cmb" Then
                     DirectCast(Me.ActiveControl, ComboBox).SelectAll()
-                Else
+                ElseIf TypeOf Me.ActiveControl Is TextBox Then
                     DirectCast(Me.ActiveControl, TextBox).SelectAll()
                 End If
             End If
@@ -134,14 +135,9 @@ Public Class SetupForm
             Dim XmlFileName As String = Pv_FullPath & "\" & WelratorConst.AtenaStyleXml
             '様式設定ファイルが無い場合はエラーとして終了（存在する場合は使用中でないか確認）
             If System.IO.File.Exists(XmlFileName) Then
-                ' Renaming the file away and back makes File.Move throw an IOException while
-                ' another process holds it open, so a file in use is caught here before it is
-                ' read. If a file with the .bak name already exists, the first move also throws
-                ' and ends in the same catch.
-                System.IO.File.Move(XmlFileName, XmlFileName & ".bak")
-                ' If this move fails, the file stays under the .bak name and the form stops
-                ' through the IOException catch.
-                System.IO.File.Move(XmlFileName & ".bak", XmlFileName)
+                ' Opening the file with no sharing throws an IOException while another process
+                ' holds it open, so a file in use is caught here before it is read.
+                System.IO.File.Open(XmlFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read, System.IO.FileShare.None).Close()
             Else
                 Dim MsgItem As String = "『宛名くん』の様式設定ファイル「" & XmlFileName & "」が見つかりませんでした。" & vbCrLf & vbCrLf & _
                                         "申し訳ありませんが『宛名くん』はご利用できません。"

@@ -408,9 +408,9 @@ Public Class WelratorFunc
         Try
             If filename <> String.Empty Then
                 If System.IO.File.Exists(filename) Then
-                    '開いていた場合状態が変わるので
-                    System.IO.File.Move(filename, filename & ".bak")
-                    System.IO.File.Move(filename & ".bak", filename)
+                    ' Opening it with no sharing throws an IOException while another process holds it
+                    ' open; the file keeps its name throughout.
+                    System.IO.File.Open(filename, FileMode.Open, FileAccess.Read, FileShare.None).Close()
                 End If
             End If
             ChkCode = 0

@@ -59,11 +59,18 @@ Public Class CsvTests
         Reset()
         Dim missing As String = InFolder("missing.csv")
         IO.File.Delete(missing)
+        WriteCsv(InFolder("typed.csv"), "")
         Dim errors As New List(Of String)
         Run(Sub(main)
                 Answer(Sub(f)
                            Dim csv As CsvForm = DirectCast(f, CsvForm)
                            csv.cmbStyleSelect.SelectedIndex = 0
+                           csv.btnOK.PerformClick()
+                           errors.Add(csv.lblErr.Text)
+                           ' As a name typed into the box leaves it: no entry selected.
+                           csv.cmbStyleSelect.SelectedIndex = -1
+                           csv.cmbStyleSelect.Text = "標準２"
+                           csv.txtFileName.Text = InFolder("typed.csv")
                            csv.btnOK.PerformClick()
                            errors.Add(csv.lblErr.Text)
                            csv.cmbStyleSelect.SelectedIndex = 1
@@ -78,7 +85,7 @@ Public Class CsvTests
                 Answer(ChooseFile(missing), Press(DialogResult.Yes), Press(DialogResult.OK))
                 main.btnInput.PerformClick()
             End Sub)
-        Assert.Equal({"入力様式を選択してください。", "入力ファイルを指定してください。"}, errors)
+        Assert.Equal({"入力様式を選択してください。", "入力様式を選択してください。", "入力ファイルを指定してください。"}, errors)
         Assert.StartsWith("エラー: 指定したファイルは取扱可能な形式ではありません。", Shown(1))
         Assert.StartsWith("確認: 指定されたファイルは、存在しませんがよろしいですか？", Shown(3))
         Assert.StartsWith("エラー: 入力ファイル「" & missing & "」が見つかりませんでした。", Shown(4))
@@ -88,7 +95,7 @@ Public Class CsvTests
     Public Sub AnExportedCsvImportsBackToTheSameRows()
         Reset()
         Dim source As String = InFolder("source.csv")
-        WriteCsv(source, "1,123-4567,東京都,千代田区,,山田,,,", "2,100-0001,大阪府,北区,,佐藤,花子,,備考")
+        WriteCsv(source, "1,123-4567,東京都,千代田区,,山田,,,", "2,100-0001,大阪府,北区,,佐藤,""花""""子"",,備考")
         Dim target As String = InFolder("saved")
         IO.File.Delete(target & ".csv")
         Dim before() As String = Nothing
@@ -106,7 +113,7 @@ Public Class CsvTests
         Assert.Equal(before, after)
         Assert.Equal("""No"",""郵便番号"",""住所１"",""住所２"",""住所３"",""宛名１"",""宛名２"",""宛名３"",""備考""" & vbCrLf &
                      """1"",""123-4567"",""東京都"",""千代田区"","""",""山田"","""","""",""""" & vbCrLf &
-                     """2"",""100-0001"",""大阪府"",""北区"","""",""佐藤"",""花子"","""",""備考""" & vbCrLf,
+                     """2"",""100-0001"",""大阪府"",""北区"","""",""佐藤"",""花""""子"","""",""備考""" & vbCrLf,
                      IO.File.ReadAllText(target & ".csv", Sjis))
     End Sub
 

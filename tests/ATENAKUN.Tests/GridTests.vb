@@ -68,6 +68,7 @@ Public Class GridTests
     Public Sub RowsAreCopiedAndPastedFromTheirHeadersDeletedAndInsertedFromTheMenuAndRenumbered()
         Reset()
         Dim afterPaste() As String = Nothing
+        Dim shortPaste As String = Nothing
         Dim menu As Boolean
         Dim afterDelete() As String = Nothing
         Dim afterInsert() As String = Nothing
@@ -80,6 +81,10 @@ Public Class GridTests
                 ClickRowHeader(grid, 2)
                 Stroke(grid, Keys.V, control:=True)
                 afterPaste = Program.Rows(main)
+                Clipboard.SetText("9" & vbTab & "100-0009")
+                ClickRowHeader(grid, 1)
+                Stroke(grid, Keys.V, control:=True)
+                shortPaste = Program.Rows(main)(1)
                 ClickRowHeader(grid, 1)
                 ClickRowHeader(grid, 1, MouseButtons.Right)
                 menu = main.ContextMenuStrip1.Visible
@@ -93,6 +98,7 @@ Public Class GridTests
             End Sub)
         Dim first As String = "123-4567" & vbTab & "東京都" & vbTab & "千代田区" & vbTab & vbTab & "山田" & vbTab & vbTab & vbTab
         Assert.Equal({"1" & vbTab & first, "2" & vbTab & "100-0001" & vbTab & "大阪府" & vbTab & "北区" & vbTab & vbTab & "佐藤" & vbTab & "花子" & vbTab & vbTab & "備考", "3" & vbTab & first}, afterPaste)
+        Assert.Equal("2" & vbTab & "100-0009" & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab, shortPaste)
         Assert.True(menu)
         Assert.Equal({"1:123-4567:山田", "2:123-4567:山田"}, afterDelete)
         Assert.Equal({"1:123-4567:山田", "2::", "3:123-4567:山田"}, afterInsert)

@@ -29,6 +29,11 @@ Public Class HelperTests
         Dim file As String = IO.Path.GetTempFileName()
         Assert.Equal(0, WelratorFunc.OpenCheck(file))
         Assert.True(IO.File.Exists(file))
+        IO.File.WriteAllText(file & ".bak", "")
+        Assert.Equal(0, WelratorFunc.OpenCheck(file))
+        Using IO.File.OpenRead(file)
+            Assert.Equal(1, WelratorFunc.OpenCheck(file))
+        End Using
         Assert.Equal(0, WelratorFunc.OpenCheck(String.Empty))
     End Sub
 

@@ -2,16 +2,16 @@ Public Class MainTests
     <Fact>
     Public Sub TheGridIsSavedOnCloseAndRestoredOnTheNextStart()
         Reset()
-        Run(Sub(main) Fill(main, ThreeAddresses))
+        Run(Sub(main) Fill(main, ThreeAddresses(0), ThreeAddresses(1).Replace("花子", """花""""子"""), ThreeAddresses(2)))
         Assert.Equal("""123-4567"",""東京都"",""千代田区"","""",""山田"","""","""",""""" & vbCrLf &
-                     """100-0001"",""大阪府"",""北区"","""",""佐藤"",""花子"","""",""備考""" & vbCrLf &
+                     """100-0001"",""大阪府"",""北区"","""",""佐藤"",""花""""子"","""",""備考""" & vbCrLf &
                      """600-0001"",""京都府"","""","""",""鈴木"","""","""",""""" & vbCrLf,
                      IO.File.ReadAllText(IO.Path.Combine(Folder, "AtenaRecent.csv"), Text.Encoding.GetEncoding(932)))
         Dim rows() As String = Nothing
         Answer(Press(DialogResult.Yes))
         Run(Sub(main) rows = Program.Rows(main))
         Assert.Equal({"1", "2", "3"}, rows.Select(Function(r) r.Split(ControlChars.Tab)(0)))
-        Assert.Equal("2" & vbTab & "100-0001" & vbTab & "大阪府" & vbTab & "北区" & vbTab & vbTab & "佐藤" & vbTab & "花子" & vbTab & vbTab & "備考", rows(1))
+        Assert.Equal("2" & vbTab & "100-0001" & vbTab & "大阪府" & vbTab & "北区" & vbTab & vbTab & "佐藤" & vbTab & "花""子" & vbTab & vbTab & "備考", rows(1))
         Assert.StartsWith("『宛名くん』を開始します。。。確認: 前回終了時の内容を表示しますか？", Shown(0))
     End Sub
 

@@ -15,7 +15,7 @@ Friend Module Program
 
     ''' <summary>Removes what earlier starts left beside the exe, so the next start is a first start.</summary>
     Public Sub Reset()
-        For Each name As String In {"AtenaStyle.xml", "FormStyle.xml", "AtenaRecent.csv", "Customer.xml"}
+        For Each name As String In {"AtenaStyle.xml", "AtenaStyle.xml.bak", "FormStyle.xml", "AtenaRecent.csv", "Customer.xml"}
             IO.File.Delete(IO.Path.Combine(Folder, name))
         Next
     End Sub

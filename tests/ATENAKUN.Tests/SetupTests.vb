@@ -30,6 +30,7 @@ Public Class SetupTests
         Reset()
         Dim csv As String = IO.Path.Combine(Folder, "styled.csv")
         WriteCsv(csv, "東京都,山田,,,,,,,100-0001")
+        IO.File.WriteAllText(IO.Path.Combine(Folder, "AtenaStyle.xml.bak"), "")
         Dim before() As String = Nothing
         Dim listed() As String = Nothing
         Dim rows() As String = Nothing
@@ -79,6 +80,7 @@ Public Class SetupTests
         Dim letters() As String = Nothing
         Dim numbers() As String = Nothing
         Dim left() As String = Nothing
+        Dim entered As String = Nothing
         Run(Sub(main)
                 Setup(main, Sub(s)
                                 NewStyle(s, "A社", "1", "2")
@@ -88,6 +90,9 @@ Public Class SetupTests
                                 letters = {s.txtItem1.Text, s.txtItem8.Text}
                                 s.cbxItem.Checked = False
                                 numbers = {s.txtItem1.Text, s.txtItem8.Text}
+                                s.ActiveControl = s.btnRegist
+                                Key(s, Keys.Enter)
+                                entered = s.ActiveControl.Name
                                 s.btnCansel.PerformClick()
                                 s.cmbStyleSelect.SelectedIndex = 1
                                 s.btnEdit.PerformClick()
@@ -97,6 +102,7 @@ Public Class SetupTests
             End Sub)
         Assert.Equal({"B", "I"}, letters)
         Assert.Equal({"2", "9"}, numbers)
+        Assert.Equal("cbxItem", entered)
         Assert.Equal({"※新規に追加する", "標準"}, left)
         Assert.Contains("<No>001</No>", IO.File.ReadAllText(IO.Path.Combine(Folder, "AtenaStyle.xml")))
         Assert.StartsWith("確認: ファイル様式「A社」を削除してもよろしいですか？", Shown(2))
