@@ -40,6 +40,7 @@ Public Class PrintTests
                            Dim pop As PrintPop = DirectCast(f, PrintPop)
                            pop.cbxKeisyouichi.SelectedItem = "宛名１"
                            pop.cbxKeisyoumei.SelectedItem = "様"
+                           pop.cbxImage.Checked = True
                            pop.btnPrint.PerformClick()
                        End Sub, Press(DialogResult.OK))
                 main.btnPrint.PerformClick()
