@@ -1,13 +1,8 @@
 Imports System.Reflection
-Imports ATENAKUN.BL
-Imports ATENAKUN.Common
 Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.Reporting
 
 
 Imports log4net
-Imports ATENAKUN.BL.LogicBase
-Imports ATENAKUN.BL.BLCommon
 
 Partial Public Class PrintPop
     Inherits System.Windows.Forms.Form
