@@ -482,12 +482,12 @@ Partial Public Class PrintPop
             End If
             ' The form is hidden, not closed, so the caller can read RetCd: 0 on success, -1 on
             ' error, 9 on cancel.
-            RetCd = 0
+            RetCd = Pc_OK
             Me.Hide()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            RetCd = -1
+            RetCd = Pc_Error
             Me.Hide()
             Exit Sub
 
@@ -508,7 +508,7 @@ Partial Public Class PrintPop
     '//////////////////////////////////////////////////////////////////////////////
     Private Sub btnCansel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCansel.Click
 
-        RetCd = 9
+        RetCd = Pc_Cansel
         Me.Hide()
 
     End Sub

@@ -104,12 +104,12 @@ Partial Public Class PrintPop
         Insatsu = 0
         ' Print type, direction and copy count start at 0 and are returned to the caller through
         ' these properties.
-        Direction = 0
+        Direction = Pc_LeftRight
         Copy = 0
 
         ' -1 is the result before the dialog is shown. The calling screen reads RetCd after the
         ' dialog closes to learn the outcome.
-        RetCd = -1
+        RetCd = Pc_Error
 
         ' The grid is kept as a reference to the caller's control. Only this constructor sets it,
         ' so the parameterless constructor leaves it Nothing.

@@ -12,7 +12,7 @@ Public Class SetupForm
         ' この呼び出しはデザイナーで必要です。
         InitializeComponent()
         ' InitializeComponent() 呼び出しの後で初期化を追加します。
-        RetCd = -1
+        RetCd = Pc_Error
     End Sub
 #Region " KeyDown押下時のエンター処理"
     ''' <summary>
@@ -124,7 +124,7 @@ Public Class SetupForm
                 Dim MsgItem As String = "基準パスが取得できませんでした。" & vbCrLf & vbCrLf & _
                                         "申し訳ありませんが『宛名くん』はご利用できません。"
                 MessageBox.Show(MsgItem, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                RetCd = -1  '戻り：中止
+                RetCd = Pc_Error  '戻り：中止
                 ' The form is hidden, not closed, so RetCd stays readable afterwards. Every
                 ' failure path leaves it at -1.
                 Call Me.Hide()
@@ -142,7 +142,7 @@ Public Class SetupForm
                 Dim MsgItem As String = "『宛名くん』の様式設定ファイル「" & XmlFileName & "」が見つかりませんでした。" & vbCrLf & vbCrLf & _
                                         "申し訳ありませんが『宛名くん』はご利用できません。"
                 MessageBox.Show(MsgItem, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                RetCd = -1  '戻り：中止
+                RetCd = Pc_Error  '戻り：中止
                 Call Me.Hide()
                 Exit Sub
             End If
@@ -165,7 +165,7 @@ Public Class SetupForm
                 Dim MsgItem As String = "『宛名くん』の様式設定ファイル「" & XmlFileName & "」の形式に誤りがあります。" & vbCrLf & vbCrLf & _
                                         "『宛名くん』を終了します、上記ファイルを削除してやり直してください。"
                 MessageBox.Show(MsgItem, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                RetCd = -1  '戻り：中止
+                RetCd = Pc_Error  '戻り：中止
                 Call Me.Hide()
                 Exit Sub
             Else
@@ -199,20 +199,20 @@ Public Class SetupForm
                 Dim MsgItem As String = "『宛名くん』の様式設定ファイルが、別プロセスで使用中です。" & vbCrLf & vbCrLf & _
                                         "終了してから再度実行してください。"
                 MessageBox.Show(MsgItem, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                RetCd = -1  '戻り：中止
+                RetCd = Pc_Error  '戻り：中止
                 Call Me.Hide()
             Else
                 Dim MsgItem As String = "『宛名くん』の様式設定ファイル確認時にエラーが発生しました。" & vbCrLf & _
                                         "Err.Number:" & Err.Number & vbCrLf & vbCrLf & _
                                         "終了してから再度実行してください。"
                 MessageBox.Show(MsgItem, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                RetCd = -1  '戻り：中止
+                RetCd = Pc_Error  '戻り：中止
                 Call Me.Hide()
             End If
         Catch ex As Exception
             Dim MsgItem As String = "『宛名くん』画面起動時にエラーが発生しました。" & vbCrLf & vbCrLf & ex.Message
             MessageBox.Show(MsgItem, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            RetCd = -1  '戻り：中止
+            RetCd = Pc_Error  '戻り：中止
             Call Me.Hide()
         End Try
     End Sub
@@ -382,7 +382,7 @@ Public Class SetupForm
 
 #Region "戻るボタン押下"
     Private Sub btnBack_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBack.Click
-        RetCd = -1 '戻り：中止
+        RetCd = Pc_Error '戻り：中止
         Me.Hide()
     End Sub
 #End Region
@@ -445,7 +445,7 @@ Public Class SetupForm
             txtStyleName.SelectAll()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            RetCd = -1  '戻り：中止
+            RetCd = Pc_Error  '戻り：中止
             Call Me.Hide()
         End Try
     End Sub
@@ -526,7 +526,7 @@ Public Class SetupForm
             cmbStyleSelect.SelectAll()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            RetCd = -1  '戻り：中止
+            RetCd = Pc_Error  '戻り：中止
             Call Me.Hide()
         End Try
     End Sub
@@ -800,7 +800,7 @@ Public Class SetupForm
             cmbStyleSelect.SelectAll()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            RetCd = -1  '戻り：中止
+            RetCd = Pc_Error  '戻り：中止
             Call Me.Hide()
         End Try
     End Sub
