@@ -222,14 +222,14 @@ Public Class CsvForm
                 ' IsNumeric accepts values such as "1.5" that Int32.TryParse rejects; TryParse
                 ' then leaves IntNo at 0, so the blank entry is selected.
                 If IsNumeric(dtSys.Rows(0).Item("LastInNo").ToString) Then
-                    Dim rtn As Boolean = Int32.TryParse(dtSys.Rows(0).Item("LastInNo").ToString, IntNo)
+                    Int32.TryParse(dtSys.Rows(0).Item("LastInNo").ToString, IntNo)
                 Else
                     IntNo = 0
                 End If
 
             Else
                 If IsNumeric(dtSys.Rows(0).Item("LastOutNo").ToString) Then
-                    Dim rtn As Boolean = Int32.TryParse(dtSys.Rows(0).Item("LastOutNo").ToString, IntNo)
+                    Int32.TryParse(dtSys.Rows(0).Item("LastOutNo").ToString, IntNo)
                 Else
                     IntNo = 0
                 End If
@@ -254,10 +254,8 @@ Public Class CsvForm
                 Exit Sub
             End If
 
-            Dim cmb As ComboBox
             AtenaNoAr.Clear()
-            cmb = cmbStyleSelect
-            With cmb
+            With cmbStyleSelect
                 .Items.Clear()
                 .BeginUpdate()
                 ' The blank first entry keeps the combo index and AtenaNoAr in step: with 3 style

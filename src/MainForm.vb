@@ -206,9 +206,7 @@ Public Class MainForm
                 '
                 '   データテーブルの作成
                 '
-                Dim dSet As New DataSet()
-                dSet = DataSet0
-                Dim dTable As DataTable = DataSet0.Tables(0)
+                Dim dTable As DataTable
                 ' A new table replaces the designer one. Its column names must equal the grid
                 ' columns' DataPropertyName, because AutoGenerateColumns is False.
                 dTable = New DataTable()
@@ -226,10 +224,8 @@ Public Class MainForm
                 '
                 Dim Line As Integer = 0
                 Dim utCnt1 As Integer = 0
-                Dim utCnt2 As Integer = 0
                 Dim dRow As DataRow
                 For Each CsvField As String() In CsvAreaList
-                    utCnt2 = utCnt2 + 1
                     dRow = dTable.NewRow()
                     utCnt1 = utCnt1 + 1
                     ' Numbers are reassigned from 1, because the autosave file holds no No column.
@@ -505,10 +501,9 @@ Public Class MainForm
             '
             '   実施
             '
-            Dim sOK As Boolean
             ' If StyleNo does not parse, Pv_SelectNo becomes 0 and the style lookup searches for
             ' '000'.
-            sOK = Integer.TryParse(csvPop.StyleNo, Pv_SelectNo)
+            Integer.TryParse(csvPop.StyleNo, Pv_SelectNo)
 
             Pv_SelectFile = csvPop.FileName
             Pv_TitleFlg = csvPop.TitleFlg
@@ -1503,7 +1498,6 @@ NextRow1:
             Dim utTable As DataTable
             Dim utRow() As DataRow
             Dim utItem() As Integer
-            Dim uNumber As Boolean
             Dim utMaxItem As Integer
             Dim utMsg As String
             Dim utRes As DialogResult
@@ -1572,15 +1566,15 @@ NextRow1:
                 Else
                     ' A value that does not parse leaves 0 in utItem. 0 means "not mapped", and
                     ' that grid column is filled with an empty string on import.
-                    uNumber = Integer.TryParse(utRow(0)("Item0").ToString(), utItem(0))
-                    uNumber = Integer.TryParse(utRow(0)("Item1").ToString(), utItem(1))
-                    uNumber = Integer.TryParse(utRow(0)("Item2").ToString(), utItem(2))
-                    uNumber = Integer.TryParse(utRow(0)("Item3").ToString(), utItem(3))
-                    uNumber = Integer.TryParse(utRow(0)("Item4").ToString(), utItem(4))
-                    uNumber = Integer.TryParse(utRow(0)("Item5").ToString(), utItem(5))
-                    uNumber = Integer.TryParse(utRow(0)("Item6").ToString(), utItem(6))
-                    uNumber = Integer.TryParse(utRow(0)("Item7").ToString(), utItem(7))
-                    uNumber = Integer.TryParse(utRow(0)("Item8").ToString(), utItem(8))
+                    Integer.TryParse(utRow(0)("Item0").ToString(), utItem(0))
+                    Integer.TryParse(utRow(0)("Item1").ToString(), utItem(1))
+                    Integer.TryParse(utRow(0)("Item2").ToString(), utItem(2))
+                    Integer.TryParse(utRow(0)("Item3").ToString(), utItem(3))
+                    Integer.TryParse(utRow(0)("Item4").ToString(), utItem(4))
+                    Integer.TryParse(utRow(0)("Item5").ToString(), utItem(5))
+                    Integer.TryParse(utRow(0)("Item6").ToString(), utItem(6))
+                    Integer.TryParse(utRow(0)("Item7").ToString(), utItem(7))
+                    Integer.TryParse(utRow(0)("Item8").ToString(), utItem(8))
                 End If
             End If
 
@@ -1693,9 +1687,7 @@ NextRow1:
             '
             '   グリッド内容読込み
             '
-            Dim dSet As New DataSet()
-            dSet = DataSet0
-            Dim dTable As DataTable = DataSet0.Tables(0)
+            Dim dTable As DataTable
             dTable = New DataTable()
             dTable.Columns.Add("番号", GetType(System.String))
             dTable.Columns.Add("郵便番号", GetType(System.String))
@@ -1829,7 +1821,6 @@ NextRow1:
         Try
             Dim utInRec As Integer = 0
             Dim utCnt1 As Integer = 0
-            Dim utCnt2 As Integer = 0
             Dim dRow As DataRow
             Dim utLenErr As Integer
 
@@ -1852,9 +1843,7 @@ NextRow1:
             '
             '   グリッド内容読込み
             '
-            Dim dSet As New DataSet()
-            dSet = DataSet0
-            Dim dTable As DataTable = DataSet0.Tables(0)
+            Dim dTable As DataTable
             dTable = New DataTable()
             dTable.Columns.Add("番号", GetType(System.String))
             dTable.Columns.Add("郵便番号", GetType(System.String))
@@ -2078,7 +2067,6 @@ NextRow1:
             Dim utItem() As Integer
             Dim utMaxItem As Integer
             Dim utSelect As String
-            Dim uNumber As Boolean
             Dim I As Integer
             Dim J As Integer
             Dim utLine As StringBuilder
@@ -2128,15 +2116,15 @@ NextRow1:
                     Next
 
                 Else
-                    uNumber = Integer.TryParse(utRow(0)("Item0").ToString(), utItem(0))
-                    uNumber = Integer.TryParse(utRow(0)("Item1").ToString(), utItem(1))
-                    uNumber = Integer.TryParse(utRow(0)("Item2").ToString(), utItem(2))
-                    uNumber = Integer.TryParse(utRow(0)("Item3").ToString(), utItem(3))
-                    uNumber = Integer.TryParse(utRow(0)("Item4").ToString(), utItem(4))
-                    uNumber = Integer.TryParse(utRow(0)("Item5").ToString(), utItem(5))
-                    uNumber = Integer.TryParse(utRow(0)("Item6").ToString(), utItem(6))
-                    uNumber = Integer.TryParse(utRow(0)("Item7").ToString(), utItem(7))
-                    uNumber = Integer.TryParse(utRow(0)("Item8").ToString(), utItem(8))
+                    Integer.TryParse(utRow(0)("Item0").ToString(), utItem(0))
+                    Integer.TryParse(utRow(0)("Item1").ToString(), utItem(1))
+                    Integer.TryParse(utRow(0)("Item2").ToString(), utItem(2))
+                    Integer.TryParse(utRow(0)("Item3").ToString(), utItem(3))
+                    Integer.TryParse(utRow(0)("Item4").ToString(), utItem(4))
+                    Integer.TryParse(utRow(0)("Item5").ToString(), utItem(5))
+                    Integer.TryParse(utRow(0)("Item6").ToString(), utItem(6))
+                    Integer.TryParse(utRow(0)("Item7").ToString(), utItem(7))
+                    Integer.TryParse(utRow(0)("Item8").ToString(), utItem(8))
                 End If
             End If
 

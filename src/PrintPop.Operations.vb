@@ -399,8 +399,7 @@ Partial Public Class PrintPop
 
                     ' 画像設定
                     If Pv_ImgFlg = True Then
-                        Dim imageFile As String = Pv_ImgFile
-                        Dim fs As New FileStream(imageFile, FileMode.Open)
+                        Dim fs As New FileStream(Pv_ImgFile, FileMode.Open)
                         Dim br As New BinaryReader(fs)
                         dr.Item(8) = br.ReadBytes(CInt(br.BaseStream.Length))
                         dr.Item(9) = "1"
@@ -447,8 +446,7 @@ Partial Public Class PrintPop
 
             ' ワンポイント画像サイズ設定
             If Pv_ImgFlg = True Then
-                Dim imageFile As String = Pv_ImgFile
-                Using fs As New FileStream(imageFile, FileMode.Open), mgrImage As Image = System.Drawing.Image.FromStream(fs)
+                Using fs As New FileStream(Pv_ImgFile, FileMode.Open), mgrImage As Image = System.Drawing.Image.FromStream(fs)
                     ' Converts the image size from pixels to twips (inch * 1440), the unit of the
                     ' report object. For example, 300 px at 96 dpi gives 300 / 96 * 1440 = 4500.
                     Dim Xfloat As Single = mgrImage.Width / mgrImage.HorizontalResolution * 1440

@@ -246,7 +246,6 @@ Public Class WelratorFunc
         DDD_Dd = CInt(Mid(Hizuke, 7, 2))
         '年の表示を和暦にしたい場合は"gg"（元号）、"yy"（年）、"MM"（月）、"dd"（日）
         Dim d As New DateTime(DDD_Yyyy, DDD_Mm, DDD_Dd)
-        Dim jc As System.Globalization.JapaneseCalendar = New System.Globalization.JapaneseCalendar()
         Return d.ToString("ggyy年MM月dd日", CultureInfo)
 
     End Function
