@@ -385,11 +385,11 @@ Public Class CsvForm
             Dim strFullPath As String = Trim(txtFileName.Text)
 
             '拡張子による判断
-            Dim strPass As String = System.IO.Path.GetExtension(strFullPath).ToLower()
+            Dim strExt As String = System.IO.Path.GetExtension(strFullPath).ToLower()
             If InOutKbn = Pc_Input Then
 
                 ' The extension is lower-cased first, so "DATA.CSV" and "Book.XLSX" are accepted.
-                If Not (strPass = ".xls" Or strPass = ".xlsx" Or strPass = ".csv") Then
+                If Not (strExt = ".xls" Or strExt = ".xlsx" Or strExt = ".csv") Then
                     txtFileName.BackColor = Color.SpringGreen
                     Dim StrErr As String = "指定したファイルは取扱可能な形式ではありません。" + Environment.NewLine + _
                                            Environment.NewLine + _
@@ -399,7 +399,7 @@ Public Class CsvForm
                 End If
 
             Else
-                If Not (strPass = ".csv" Or strPass = ".txt") Then
+                If Not (strExt = ".csv" Or strExt = ".txt") Then
                     ' Any other extension gets ".csv" appended: "list" becomes "list.csv" and
                     ' "list.xls" becomes "list.xls.csv". The text box is updated so the existence
                     ' check, the saved setting and FileName all use the same name.

@@ -702,7 +702,7 @@ Public Class MainForm
             '
             '   一部行印刷の処理を行うかを判定します
             '
-            Dim Secect As Boolean
+            Dim SelMode As Boolean
             Dim uMsg As String
             Dim uRes As DialogResult
 
@@ -713,13 +713,13 @@ Public Class MainForm
                 uRes = MessageBox.Show(uMsg, "確認", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 '   選択行が存在する場合ユーザの判定を促します
                 If uRes = System.Windows.Forms.DialogResult.Yes Then
-                    Secect = True
+                    SelMode = True
                 Else
-                    Secect = False
+                    SelMode = False
                 End If
             Else
                 '   未選択の場合この判定は行わない
-                Secect = False
+                SelMode = False
             End If
             '
             '   印字文字チェック
@@ -754,7 +754,7 @@ Public Class MainForm
             J3Flg = True
             ' The free-licence code always prints with J3Flg False, whatever Pv_J3Flg holds.
             If Pv_CustomerCode = "zzzz-zzzz-zzzzz" Then J3Flg = False
-            Dim printDlg As PrintPop = New PrintPop(dgvMeisai, Secect, J3Flg)
+            Dim printDlg As PrintPop = New PrintPop(dgvMeisai, SelMode, J3Flg)
             printDlg.ShowDialog()
             Me.Enabled = True
             '
@@ -897,7 +897,7 @@ Public Class MainForm
         Dim rowIndex As Integer
         Dim minVal As Integer
         Dim maxVal As Integer
-        Dim column As DataGridViewCell
+        Dim cell As DataGridViewCell
         Dim pastestring As String
         Dim d As Integer
         Dim pasteStr As String
@@ -936,8 +936,8 @@ Public Class MainForm
                     Clipboard.SetDataObject(Clipboard.GetData(DataFormats.UnicodeText))
                     Pv_CopyMode = False
                     ' The cut cells are emptied once their text is on the clipboard.
-                    For Each column In dgvMeisai.SelectedCells
-                        column.Value = String.Empty
+                    For Each cell In dgvMeisai.SelectedCells
+                        cell.Value = String.Empty
                     Next
                     e.Handled = True
                 End If
@@ -981,12 +981,12 @@ Public Class MainForm
                     minVal = 9
                     maxVal = 0
 
-                    For Each column In dgvMeisai.SelectedCells
-                        If minVal > column.ColumnIndex Then
-                            minVal = column.ColumnIndex
+                    For Each cell In dgvMeisai.SelectedCells
+                        If minVal > cell.ColumnIndex Then
+                            minVal = cell.ColumnIndex
                         End If
-                        If maxVal < column.ColumnIndex Then
-                            maxVal = column.ColumnIndex
+                        If maxVal < cell.ColumnIndex Then
+                            maxVal = cell.ColumnIndex
                         End If
                     Next
 
@@ -1032,9 +1032,9 @@ Public Class MainForm
                 '   Ctrl+Dでコピー情報クリア
                 '
                 If e.KeyCode = System.Windows.Forms.Keys.D AndAlso e.Control Then
-                    For Each column In dgvMeisai.SelectedCells
-                        dRow = dgvMeisai.Rows(column.RowIndex)
-                        dRow.Cells(column.ColumnIndex).Value = String.Empty
+                    For Each cell In dgvMeisai.SelectedCells
+                        dRow = dgvMeisai.Rows(cell.RowIndex)
+                        dRow.Cells(cell.ColumnIndex).Value = String.Empty
                     Next
                     e.Handled = True
                 End If
@@ -1042,9 +1042,9 @@ Public Class MainForm
                 '   Deleteキーでコピー情報クリア
                 '
                 If e.KeyCode = Keys.Delete Then
-                    For Each column In dgvMeisai.SelectedCells
-                        dRow = dgvMeisai.Rows(column.RowIndex)
-                        dRow.Cells(column.ColumnIndex).Value = String.Empty
+                    For Each cell In dgvMeisai.SelectedCells
+                        dRow = dgvMeisai.Rows(cell.RowIndex)
+                        dRow.Cells(cell.ColumnIndex).Value = String.Empty
                     Next
                     e.Handled = True
                 End If
@@ -1487,7 +1487,7 @@ NextRow1:
             '   宛名様式設定ファイル存在チェック
             '-------------------------------------------------------------------
             '
-            Dim utStyleName As Boolean = False
+            Dim utAddFlg As Boolean = False
             Dim I As Integer = 0
             Dim utMeisaiCnt As Integer = 0
             Dim utNameCnt As Integer = 0
@@ -1520,7 +1520,7 @@ NextRow1:
                         Next
                     End If
                 Else
-                    utStyleName = True
+                    utAddFlg = True
                 End If
             End If
 
@@ -1613,7 +1613,7 @@ NextRow1:
                     '   Excel取得データ処理
                     '-------------------------------------------------------------------
                     '
-                    xlsGridSet(utItem, utMaxItem, utStyleName)
+                    xlsGridSet(utItem, utMaxItem, utAddFlg)
 
                 ElseIf utExt = ".csv" Then
                     '
@@ -1621,7 +1621,7 @@ NextRow1:
                     '   CSV取得データ処理
                     '-------------------------------------------------------------------
                     '
-                    CsvGridSet(utItem, utMaxItem, utStyleName)
+                    CsvGridSet(utItem, utMaxItem, utAddFlg)
 
                 Else
                     ' 定義ファイル以外は読み込まない
@@ -1910,10 +1910,10 @@ NextRow1:
                         excelSheet = excelBook.Worksheets(SheetName)
                         Try
                             Dim rowIndex As Integer
-                            Dim tabIndex As Integer
+                            Dim colIndex As Integer
 
                             rowIndex = 0
-                            tabIndex = 0
+                            colIndex = 0
                             utInRec = 1
 
                             ' Import ends at the first row whose 住所１ source column (cItemNo(2)) is
@@ -1933,26 +1933,26 @@ NextRow1:
                                 dRow = dTable.NewRow()
                                 rowIndex = rowIndex + 1
                                 dRow(0) = rowIndex
-                                For tabIndex = 1 To 8
+                                For colIndex = 1 To 8
 
-                                    If cItemNo(tabIndex) = 0 Then
-                                        dRow(tabIndex) = ""
+                                    If cItemNo(colIndex) = 0 Then
+                                        dRow(colIndex) = ""
                                     Else
-                                        dRow(tabIndex) = excelSheet.Cells(utInRec, cItemNo(tabIndex)).Value
-                                        If dRow(tabIndex).ToString() <> String.Empty Then
-                                            If tabIndex = 1 Then
-                                                If System.Text.Encoding.GetEncoding("shift-jis").GetByteCount(dRow(tabIndex)) > 60 Then
+                                        dRow(colIndex) = excelSheet.Cells(utInRec, cItemNo(colIndex)).Value
+                                        If dRow(colIndex).ToString() <> String.Empty Then
+                                            If colIndex = 1 Then
+                                                If System.Text.Encoding.GetEncoding("shift-jis").GetByteCount(dRow(colIndex)) > 60 Then
                                                     If utLenErr = 0 Then utLenErr = rowIndex
                                                 End If
                                             Else
-                                                If System.Text.Encoding.GetEncoding("shift-jis").GetByteCount(dRow(tabIndex)) > 60 Then
+                                                If System.Text.Encoding.GetEncoding("shift-jis").GetByteCount(dRow(colIndex)) > 60 Then
                                                     If utLenErr = 0 Then utLenErr = rowIndex
                                                 End If
                                             End If
                                         End If
                                     End If
 
-                                Next tabIndex
+                                Next colIndex
                                 dTable.Rows.Add(dRow)
                                 utInRec = utInRec + 1
                             Loop

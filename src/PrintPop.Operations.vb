@@ -162,8 +162,8 @@ Partial Public Class PrintPop
         Dim BtnColor() As Boolean                       ' ラベルボタンカラー配列
         Dim Keisyou As String
         Dim Keisyoumei As Integer
-        Dim LebelCount As Integer
-        Dim LebelVal As Integer
+        Dim LabelCount As Integer
+        Dim LabelVal As Integer
         Dim Kensu As Integer
         Dim PreviewFlg As Boolean
         Dim W_SampCnt As Integer
@@ -194,13 +194,13 @@ Partial Public Class PrintPop
 
             ' 入力エラーチェック
             ' ラベル選択チェック
-            LebelCount = 0
-            For LebelVal = 1 To 12
-                If Me(LebelVal) = True Then
-                    LebelCount = LebelCount + 1
+            LabelCount = 0
+            For LabelVal = 1 To 12
+                If Me(LabelVal) = True Then
+                    LabelCount = LabelCount + 1
                 End If
             Next
-            If LebelCount = 0 Then
+            If LabelCount = 0 Then
                 lblErrmsg.Text = "ラベルが選択されていません。"
                 ' Leaving through Exit Sub still runs Finally, which resets the cursor.
                 Exit Sub
@@ -274,7 +274,7 @@ Partial Public Class PrintPop
                 ' Only the first sheet follows the selected positions. For example, with 3
                 ' positions selected and 2 recipients times 3 copies (6 labels), the user is asked
                 ' to confirm or cancel.
-                If Kensu > LebelCount Then              ' 配置スタートエリアが２ページ目前提
+                If Kensu > LabelCount Then              ' 配置スタートエリアが２ページ目前提
                     Dim dr As DialogResult = MessageBox.Show("ラベル指定は１ページ目のみが有効です。" & vbCrLf & "（２ページ目からは全面に印刷します）" & vbCrLf & vbCrLf & "［ＯＫ］：印刷処理を続行する、" & "［キャンセル］：キャンセルする", "確認", MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
                     If dr = DialogResult.Cancel Then
                         Exit Sub
@@ -312,7 +312,7 @@ Partial Public Class PrintPop
             ' Kensu held the planned total for the warning above. From here on it counts the data
             ' rows actually added.
             Kensu = 0
-            LebelVal = 0
+            LabelVal = 0
             ' Upper bound on data rows across all recipients and copies. It is 12 when the
             ' customer code is the sentinel set above, and 99999 otherwise. Blank filler rows are
             ' not counted.

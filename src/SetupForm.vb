@@ -247,7 +247,7 @@ Public Class SetupForm
             txtItem7.Text = Trim(txtItem7.Text)
             txtItem8.Text = Trim(txtItem8.Text)
             '各項目のカラムチェック
-            If ColmunCheck() = False Then
+            If ColumnCheck() = False Then
                 ' Rejected input puts the box back to number display without converting any text.
                 cbxItem.Checked = False
                 Exit Sub
@@ -435,7 +435,7 @@ Public Class SetupForm
             ' Setting False and then the saved state raises CheckedChanged only when the box was
             ' checked. In that case the loaded numbers are shown as column letters. When it was
             ' unchecked, no event fires and the boxes keep the text as loaded. For a new entry all
-            ' boxes are empty, so ColmunCheck fails inside the handler and the box ends up
+            ' boxes are empty, so ColumnCheck fails inside the handler and the box ends up
             ' unchecked.
             cbxItem.Checked = False
             cbxItem.Checked = CheckBool
@@ -565,77 +565,77 @@ Public Class SetupForm
             Else
             End If
             'カラム入力確認チェック（新設）
-            If Not ColmunCheck() Then Exit Sub
-            Dim IntDod As Integer = 0
+            If Not ColumnCheck() Then Exit Sub
+            Dim IntOver As Integer = 0
 
             ' A box fails when it holds more than three characters or when ColAlpToNum gives over
             ' 999. The first failing box gets focus, and the boxes after it are not checked.
-            If txtItem0.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem0.Text) > 999 Then IntDod = 1
-            If IntDod = 1 Then
+            If txtItem0.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem0.Text) > 999 Then IntOver = 1
+            If IntOver = 1 Then
                 txtItem0.BackColor = Color.Magenta
                 ActiveControl = txtItem0
                 txtItem0.SelectAll()
                 lblErr.Text = "カラム（列）の変換で数値３桁を越えます。"
                 Exit Sub
             End If
-            If txtItem1.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem1.Text) > 999 Then IntDod = 1
-            If IntDod = 1 Then
+            If txtItem1.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem1.Text) > 999 Then IntOver = 1
+            If IntOver = 1 Then
                 txtItem1.BackColor = Color.Magenta
                 ActiveControl = txtItem1
                 txtItem1.SelectAll()
                 lblErr.Text = "カラム（列）位置が数値３桁を越えます。"
                 Exit Sub
             End If
-            If txtItem2.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem2.Text) > 999 Then IntDod = 1
-            If IntDod = 1 Then
+            If txtItem2.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem2.Text) > 999 Then IntOver = 1
+            If IntOver = 1 Then
                 txtItem2.BackColor = Color.Magenta
                 ActiveControl = txtItem2
                 txtItem2.SelectAll()
                 lblErr.Text = "カラム（列）位置が数値３桁を越えます。"
                 Exit Sub
             End If
-            If txtItem3.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem3.Text) > 999 Then IntDod = 1
-            If IntDod = 1 Then
+            If txtItem3.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem3.Text) > 999 Then IntOver = 1
+            If IntOver = 1 Then
                 txtItem3.BackColor = Color.Magenta
                 ActiveControl = txtItem3
                 txtItem3.SelectAll()
                 lblErr.Text = "カラム（列）位置が数値３桁を越えます。"
                 Exit Sub
             End If
-            If txtItem4.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem4.Text) > 999 Then IntDod = 1
-            If IntDod = 1 Then
+            If txtItem4.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem4.Text) > 999 Then IntOver = 1
+            If IntOver = 1 Then
                 txtItem4.BackColor = Color.Magenta
                 ActiveControl = txtItem4
                 txtItem4.SelectAll()
                 lblErr.Text = "カラム（列）位置が数値３桁を越えます。"
                 Exit Sub
             End If
-            If txtItem5.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem5.Text) > 999 Then IntDod = 1
-            If IntDod = 1 Then
+            If txtItem5.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem5.Text) > 999 Then IntOver = 1
+            If IntOver = 1 Then
                 txtItem5.BackColor = Color.Magenta
                 ActiveControl = txtItem5
                 txtItem5.SelectAll()
                 lblErr.Text = "カラム（列）位置が数値３桁を越えます。"
                 Exit Sub
             End If
-            If txtItem6.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem6.Text) > 999 Then IntDod = 1
-            If IntDod = 1 Then
+            If txtItem6.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem6.Text) > 999 Then IntOver = 1
+            If IntOver = 1 Then
                 txtItem6.BackColor = Color.Magenta
                 ActiveControl = txtItem6
                 txtItem6.SelectAll()
                 lblErr.Text = "カラム（列）位置が数値３桁を越えます。"
                 Exit Sub
             End If
-            If txtItem7.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem7.Text) > 999 Then IntDod = 1
-            If IntDod = 1 Then
+            If txtItem7.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem7.Text) > 999 Then IntOver = 1
+            If IntOver = 1 Then
                 txtItem7.BackColor = Color.Magenta
                 ActiveControl = txtItem7
                 txtItem7.SelectAll()
                 lblErr.Text = "カラム（列）位置が数値３桁を越えます。"
                 Exit Sub
             End If
-            If txtItem8.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem8.Text) > 999 Then IntDod = 1
-            If IntDod = 1 Then
+            If txtItem8.Text.Length > 3 OrElse WelratorFunc.ColAlpToNum(txtItem8.Text) > 999 Then IntOver = 1
+            If IntOver = 1 Then
                 txtItem8.BackColor = Color.Magenta
                 ActiveControl = txtItem8
                 txtItem8.SelectAll()
@@ -900,7 +900,7 @@ Public Class SetupForm
     ''' </summary>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function ColmunCheck() As Boolean
+    Private Function ColumnCheck() As Boolean
         ' Validates the nine column boxes and also changes them: "0", "00" and "000" are emptied,
         ' and failing boxes are coloured and focused. Returns True only when at least one box is
         ' filled, every non-numeric entry maps to a positive column through ColAlpToNum, and no
